@@ -1,0 +1,152 @@
+Imports System.IO
+
+Public Class frmBackupRestore
+    Private backupFolder As String
+    Private apeSecondaryProcess As Process
+
+    Private Sub frmBackupRestore_Load(sender As Object, e As System.EventArgs) Handles Me.Load
+        AddHandler tbcSrcBackup.TextBox.TextChanged, AddressOf HandleFolderChanged
+        ' One-shot timer: fires once after 500 ms and never repeats. Its callback runs off the UI
+        ' thread.
+        Dim myTimer As New System.Threading.Timer(New System.Threading.TimerCallback(AddressOf Init), Nothing, 500, System.Threading.Timeout.Infinite)
+    End Sub
+    Private Sub Init()
+        ' Controls may only be touched on the UI thread, so the setup is marshalled back to it.
+        Me.Invoke(New SafeInvoke(AddressOf SafeInit))
+    End Sub
+    Private Sub SafeInit()
+        lvBackupFiles.Columns.Add("File Name")
+        lvBackupFiles.Columns.Add("Date").TextAlign = HorizontalAlignment.Right
+        lvBackupFiles.Columns.Add("Size").TextAlign = HorizontalAlignment.Right
+
+        'default
+        Dim info As New System.IO.FileInfo(collection.FileName)
+        ' Setting this text fires TextChanged, which fills the list. So the handler must be
+        ' attached before this runs.
+        tbcSrcBackup.TextBox.Text = Path.Combine(info.DirectoryName, "Backup")
+    End Sub
+    Private Delegate Sub SafeInvoke()
+
+    Private Sub HandleFolderChanged()
+        LoadAvailableBackups()
+    End Sub
+
+    Private Sub LoadAvailableBackups()
+        Dim thatDir As DirectoryInfo = New DirectoryInfo(tbcSrcBackup.TextBox.Text)
+        ' Kept so Create Backup writes into the folder that is listed.
+        backupFolder = thatDir.FullName
+
+        lvBackupFiles.Items.Clear()
+
+        Dim dataWithUnit As DataWithUnit
+        For Each item In thatDir.GetFiles("*.nml")
+            With lvBackupFiles.Items.Add(item.Name)
+                .SubItems.Add(String.Format("{0:MMM d, yy h:mm:ss tt}", item.CreationTime))
+                dataWithUnit = ToBytesWithUnits(item.Length)
+                .SubItems.Add(String.Format("{0:0.0} {1}", dataWithUnit.value, dataWithUnit.unit))
+                ' Delete, Test and Restore read the FileInfo back from Tag.
+                .Tag = item
+            End With
+        Next
+
+        ' With no rows, size columns to their header text so the headers stay readable.
+        If lvBackupFiles.Items.Count = 0 Then
+            lvBackupFiles.AutoResizeColumns(ColumnHeaderAutoResizeStyle.HeaderSize)
+        Else
+            lvBackupFiles.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
+        End If
+
+        ' Index 1 is the Date column added in SafeInit.
+        lvBackupFiles.SortingColumnIndex = 1
+        lvBackupFiles.Sorting = Windows.Forms.SortOrder.Ascending
+        lvBackupFiles.Focus()
+
+        SetButtonsState()
+    End Sub
+
+    Private Sub SetButtonsState()
+        ' Delete works on any number of rows. Restore and Test read only SelectedItems(0), so they
+        ' need exactly one.
+        Dim oneItemSelected As Boolean = (Not lvBackupFiles.SelectedItems Is Nothing AndAlso lvBackupFiles.SelectedItems.Count >= 1)
+        Dim theOneItemSelected As Boolean = (Not lvBackupFiles.SelectedItems Is Nothing AndAlso lvBackupFiles.SelectedItems.Count = 1)
+        btnRestore.Enabled = theOneItemSelected
+        btnDelete.Enabled = oneItemSelected
+        btnTest.Enabled = theOneItemSelected
+    End Sub
+
+    Private Sub xlbBackup_Click(sender As System.Object, e As System.EventArgs) Handles xlbBackup.Click
+        Dim newFileName As String = collection.GetBackupFileName()
+        collection.SaveAs(Path.Combine(backupFolder, newFileName), True)
+        LoadAvailableBackups()
+    End Sub
+
+    Private Sub btnDelete_Click(sender As System.Object, e As System.EventArgs) Handles btnDelete.Click
+        Dim info As FileInfo
+        For Each item In lvBackupFiles.SelectedItems
+            info = item.tag
+            My.Computer.FileSystem.DeleteFile(info.FullName,
+                                              FileIO.UIOption.AllDialogs,
+                                              FileIO.RecycleOption.SendToRecycleBin)
+        Next
+        LoadAvailableBackups()
+    End Sub
+
+    Private Sub xlbClose_Click(sender As System.Object, e As System.EventArgs) Handles xlbClose.Click
+        Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Close()
+    End Sub
+
+    Private Sub lvBackupFiles_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles lvBackupFiles.SelectedIndexChanged
+        SetButtonsState()
+
+    End Sub
+
+    Private Sub btnBrowse_Click(sender As System.Object, e As System.EventArgs) Handles btnBrowse.Click
+        Using m As New FolderBrowserDialog
+            With m
+                .Description = "Select Traktor's Backup Folder"
+                .SelectedPath = tbcSrcBackup.TextBox.Text
+                .ShowNewFolderButton = False
+                If .ShowDialog = Windows.Forms.DialogResult.OK Then
+                    tbcSrcBackup.TextBox.Text = .SelectedPath
+                End If
+            End With
+        End Using
+    End Sub
+
+    Private Sub btnTest_Click(sender As System.Object, e As System.EventArgs) Handles btnTest.Click
+        Dim info As New ProcessStartInfo
+        info.FileName = System.IO.Path.Combine(My.Application.Info.DirectoryPath, My.Application.Info.AssemblyName + ".exe")
+        ' Quoted so a path with spaces stays one argument.
+        info.Arguments = """" + CType(lvBackupFiles.SelectedItems.Item(0).Tag, FileInfo).FullName + """ -TestMode"
+
+        apeSecondaryProcess = System.Diagnostics.Process.Start(info)
+
+        ' The form stays disabled until the test instance exits.
+        Me.Enabled = False
+        apeSecondaryProcess.WaitForExit()
+        Me.Enabled = True
+    End Sub
+
+    Private Sub btnRestore_Click(sender As System.Object, e As System.EventArgs) Handles btnRestore.Click
+        Using f As New frmConfirmDialog
+            f.lblMsg.Text = String.Format("Are you sure you want to use the selected backuped collection as your main collection?{0}{0}If you decide to do so, your current collection will be moved to the Recycle Bin.", Environment.NewLine)
+            ' The hidden list's width goes to the message label.
+            f.lblMsg.Width += f.lvData.Width
+            f.lvData.Visible = False
+            f.chkDontShowAgain.Visible = False
+            If f.ShowDialog(Me) = System.Windows.Forms.DialogResult.Yes Then
+                ' CopyTo is called without overwrite, so the current file must be gone before the
+                ' copy.
+                My.Computer.FileSystem.DeleteFile(collection.FileName, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                Dim i As FileInfo = CType(lvBackupFiles.SelectedItems.Item(0).Tag, FileInfo)
+                i.CopyTo(collection.FileName)
+                ' OK tells the caller a restore happened. Close alone returns Cancel.
+                Me.DialogResult = System.Windows.Forms.DialogResult.OK
+                Me.Close()
+            End If
+        End Using
+
+    End Sub
+
+End Class

@@ -13,7 +13,8 @@ Public Class SmartPlaylist
     ''' Starts dirty, so the first Process call always scans the whole collection.
     ''' </summary>
     Private mIsDirty As Boolean = True
-    Private mTracks As New List(Of XElement)
+    ' The cached tracks are not saved with the settings; a loaded playlist scans again.
+    <NonSerialized()> Private mTracks As New List(Of XElement)
 
     Public Sub New()
         mFields.Add("Album", GetType(String))
@@ -280,6 +281,12 @@ Public Class SmartPlaylist
         c.Result = fileexists = value
     End Sub
 
+    <Runtime.Serialization.OnDeserialized()>
+    Private Sub OnDeserialized(ByVal context As Runtime.Serialization.StreamingContext)
+        mTracks = New List(Of XElement)
+        mIsDirty = True
+    End Sub
+
     Public ReadOnly Property IsDirty As Boolean
         Get
             Return mIsDirty
@@ -305,11 +312,12 @@ Public Class SmartPlaylist
     ''' One rule of a playlist. Result is overwritten for each track tested, and Tracks holds the
     ''' members of the named playlists for Item rules.
     ''' </summary>
+    <Serializable()>
     Public Class Condition
         Private mFieldName, mComparer As String
         Private mValue As String
         Private mValues As List(Of String)
-        Private mTracks As List(Of XElement)
+        <NonSerialized()> Private mTracks As List(Of XElement)
         Private mResult As Boolean
 
         ''' <summary>

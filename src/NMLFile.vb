@@ -133,9 +133,10 @@ Public Class NMLFile
         ' "C:\" becomes "C:", matching how VOLUME is stored.
         If currentRoot.EndsWith(Path.DirectorySeparatorChar) Then currentRoot = currentRoot.Substring(0, currentRoot.Length - 1)
         entry.<LOCATION>.@VOLUME = currentRoot
-        ' For "C:\Music\House", the root "C:\" is stripped and a separator prepended, giving
-        ' "\Music\House", then "/:Music/:House", and the trailing "/:" is added next.
-        Dim subDirectory As String = String.Concat(Path.DirectorySeparatorChar, Path.GetFullPath(fileSystemPath).Replace(Path.GetPathRoot(fileSystemPath), "")).Replace(Path.DirectorySeparatorChar, "/:")
+        ' For "C:\Music\House", the leading root "C:\" is cut and a separator prepended, giving
+        ' "\Music\House", then "/:Music/:House", and the trailing "/:" is added next. A root of "/"
+        ' gives the same form with an empty VOLUME.
+        Dim subDirectory As String = String.Concat(Path.DirectorySeparatorChar, Path.GetFullPath(fileSystemPath).Substring(Path.GetPathRoot(fileSystemPath).Length)).Replace(Path.DirectorySeparatorChar, "/:")
         If Not subDirectory.EndsWith("/:") Then subDirectory += "/:"
         entry.<LOCATION>.@DIR = subDirectory
         Dim newFileName As String = GetTrackFileName(entry, False)
@@ -284,10 +285,10 @@ Public Class NMLFile
 
         'Obtiene datos del archivo multimedia
         Dim fileName = IO.Path.GetFileName(file)
-        ' This assumes a drive-letter path. "D:\Music\a.mp3" gives "/:Music/:" and volume
-        ' "D:". A path with no ':' makes index 1 throw.
-        Dim subdirectory = String.Concat(Path.GetDirectoryName(file).Split(":"c)(1).Replace(Path.DirectorySeparatorChar, "/:"), "/:")
-        Dim volume = String.Concat(Path.GetDirectoryName(file).Split(":"c)(0), ":")
+        ' The volume is the path's root without its separator. "D:\Music\a.mp3" gives "/:Music/:"
+        ' and volume "D:"; "/home/u/a.mp3" gives "/:home/:u/:" and an empty volume.
+        Dim volume = Path.GetPathRoot(file).TrimEnd(Path.DirectorySeparatorChar)
+        Dim subdirectory = String.Concat(Path.GetDirectoryName(file).Substring(volume.Length).Replace(Path.DirectorySeparatorChar, "/:"), "/:")
 
         ' Matching all three location parts case-insensitively reuses an existing collection
         ' entry, so re-adding a file does not duplicate it.
@@ -384,8 +385,8 @@ Public Class NMLFile
         ' gives an empty name here.
         Dim fileName As String = GetTrackFileName(entry, True)
         Dim fname = System.IO.Path.GetFileName(fileName)
-        Dim subdirectory = String.Concat(Path.GetDirectoryName(fileName).Split(":"c)(1).Replace(Path.DirectorySeparatorChar, "/:"), "/:")
-        Dim volume = String.Concat(Path.GetDirectoryName(fileName).Split(":"c)(0), ":")
+        Dim volume = Path.GetPathRoot(fileName).TrimEnd(Path.DirectorySeparatorChar)
+        Dim subdirectory = String.Concat(Path.GetDirectoryName(fileName).Substring(volume.Length).Replace(Path.DirectorySeparatorChar, "/:"), "/:")
 
         Dim q = From track In Me.Tracks()
                 Where track.<LOCATION>.@DIR.ToLower = subdirectory.ToLower AndAlso track.<LOCATION>.@FILE.ToLower = fname.ToLower AndAlso track.<LOCATION>.@VOLUME.ToLower = volume.ToLower

@@ -56,7 +56,7 @@ Partial Class frmExportPlaylistAs
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(79, 27)
         Me.btnCancel.TabIndex = 59
-        Me.btnCancel.Text = "Canel"
+        Me.btnCancel.Text = "Cancel"
         Me.btnCancel.UseVisualStyleBackColor = True
         '
         'btnOK

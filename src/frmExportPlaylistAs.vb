@@ -31,7 +31,7 @@ Public Class frmExportPlaylistAs
         Enabled = True
     End Sub
 
-    Private Sub frmExportPlaylistAs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs)
+    Private Sub frmExportPlaylistAs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' These values are restored in the Load handler on the next use.
         settings.xpasWindowLocation = Me.Location
         settings.xpasWindowSize = Me.Size
@@ -43,7 +43,7 @@ Public Class frmExportPlaylistAs
         settings.xpasPath = tbcDstFolder.TextBox.Text
     End Sub
 
-    Private Sub frmExportPlaylistAs_Load(sender As System.Object, e As System.EventArgs)
+    Private Sub frmExportPlaylistAs_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
         ' An empty location or size means nothing was saved yet, so the designer defaults are
         ' kept.
         If Not settings.xpasWindowLocation.IsEmpty Then
@@ -218,7 +218,7 @@ Public Class frmExportPlaylistAs
         End Using
     End Sub
 
-    Private Sub frmExportPlaylistAs_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs)
+    Private Sub frmExportPlaylistAs_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles Me.Paint
         With e.Graphics
             ' draw outline rect
             Using pen As New Pen(Color.FromArgb(73, 72, 69))
@@ -252,6 +252,11 @@ Public Class frmExportPlaylistAs
                 End Using
             End If
         End With
+    End Sub
+
+    Private Sub frmExportPlaylistAs_Layout(sender As Object, e As LayoutEventArgs) Handles Me.Layout
+        ' The progress bar takes the free strip left of the buttons.
+        pRect = New Rectangle(lvData.Left, btnCancel.Top, btnCancel.Left - 6 - lvData.Left, btnCancel.Height)
     End Sub
 
     Private Sub chkCopyTracks_CheckedChanged(sender As Object, e As EventArgs) Handles chkCopyTracks.CheckedChanged

@@ -236,7 +236,7 @@ Public Class frmID3TagEditor
     Private Sub UpdateDateFields(ByVal sender As Object, ByVal e As EventArgs)
         ' The event comes from the inner TextBox, so its Parent is the container. The container's
         ' name is the prefix for the Year, Month and Day boxes.
-        Dim tbcContainer As selmelorTextBoxContainer = CType(CType(sender, TextBox).Parent, selmelorTextBoxContainer)
+        Dim tbcContainer As selmelorTextBoxContainer = CType(CType(sender, Windows.Forms.TextBox).Parent, selmelorTextBoxContainer)
         Dim text As String = tbcContainer.TextBox.Text
 
         If Not text = "" Then
@@ -298,7 +298,7 @@ Public Class frmID3TagEditor
         Dim newFileName = String.Format("{0}.{1}", tbcFileName.TextBox.Text, tbcFileExtension.TextBox.Text)
         ' These characters are not allowed in Windows file names. The folder is read-only, so only
         ' the name is checked.
-        For Each chr In "\/:*?""<>|"
+        For Each chr As Char In "\/:*?""<>|"
             If newFileName.Contains(chr) Then
                 MsgBox(String.Concat("The file name cannot contain the '", chr, "' character"), MsgBoxStyle.Information, "Invalid File Name")
                 Return False

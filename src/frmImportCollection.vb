@@ -19,7 +19,7 @@ Public Class frmImportCollection
                 If .ShowDialog() = Windows.Forms.DialogResult.OK Then
                     tbcSrcCol.TextBox.Text = .FileName
                     Cursor = Cursors.WaitCursor
-                    impCol = New NMLFile(.FileName, Nothing)
+                    impCol = New NMLFile(.FileName)
                     impCol.CheckCollectionVersion(True)
                     GetSourceFolders()
                     Cursor = Cursors.Default

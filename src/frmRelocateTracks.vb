@@ -223,6 +223,11 @@ Public Class frmRelocateTracks
     End Sub
 
 
+    Private Sub frmRelocateTracks_Layout(ByVal sender As Object, ByVal e As LayoutEventArgs) Handles Me.Layout
+        ' The progress bar takes the free strip left of the buttons.
+        pRect = New Rectangle(scPanel.Left, btnCancel.Top, btnCancel.Left - 6 - scPanel.Left, btnCancel.Height)
+    End Sub
+
     Private Sub frmRelocateTracks_Paint(ByVal sender As Object, ByVal e As System.Windows.Forms.PaintEventArgs) Handles MyBase.Paint
         Dim g As Graphics = e.Graphics
         Using p As New Drawing.Pen(Color.FromArgb(73, 72, 69))

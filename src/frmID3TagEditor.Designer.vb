@@ -258,7 +258,7 @@ Partial Class frmID3TagEditor
         Me.btnCancel.Name = "btnCancel"
         Me.btnCancel.Size = New System.Drawing.Size(79, 27)
         Me.btnCancel.TabIndex = 57
-        Me.btnCancel.Text = "Canel"
+        Me.btnCancel.Text = "Cancel"
         Me.btnCancel.UseVisualStyleBackColor = True
         '
         'btnReadTags

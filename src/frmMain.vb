@@ -142,10 +142,10 @@ Public Class frmMain
 
 #Region "Track list"
     Public Sub AddColumns(ByVal lv As selmelorListView)
-        For Each header In {"File Name", "Title", "Artist", "Release", "Label", "Genre", "BPM", "Key", "Rating"}
+        For Each header In {"File Name", "Title", "Artist", "Release", "Label", "Genre", "BPM", "Key", "Rating", "Folder"}
             lv.Columns.Add(header, 110)
         Next
-        lv.RatingColumn = lv.Columns.Count - 1
+        lv.RatingColumn = 8
     End Sub
 
     ''' <summary>
@@ -164,7 +164,7 @@ Public Class frmMain
 
     Private Function CreateItem(ByVal t As XElement) As ListViewItem
         ' RANKING runs from 0 to 255, 51 to a star.
-        Dim cells() As String = {t.<LOCATION>.@FILE, t.@TITLE, t.@ARTIST, t.<ALBUM>.@TITLE, t.<INFO>.@LABEL, t.<INFO>.@GENRE, t.<TEMPO>.@BPM, t.<INFO>.@KEY, CInt(Val(t.<INFO>.@RANKING) / 51).ToString()}
+        Dim cells() As String = {t.<LOCATION>.@FILE, t.@TITLE, t.@ARTIST, t.<ALBUM>.@TITLE, t.<INFO>.@LABEL, t.<INFO>.@GENRE, t.<TEMPO>.@BPM, t.<INFO>.@KEY, CInt(Val(t.<INFO>.@RANKING) / 51).ToString(), NMLFile.GetTrackFilePath(t, True)}
         Return New ListViewItem((From c In cells Select If(c, "")).ToArray()) With {.Tag = t}
     End Function
 

@@ -46,7 +46,9 @@ Public Class selmelorComboBoxContainer
         AddHandler tbcCtrl.TextBox.KeyUp, AddressOf Handle_KeyUp
         AddHandler lbData.KeyUp, AddressOf Handle_KeyUp
         AddHandler tbcCtrl.TextBox.TextChanged, AddressOf SyncListBoxToTextBox
-        AddHandler lbData.SelectedValueChanged, AddressOf SyncTextBoxToListBox
+        ' SelectedIndexChanged, attached before any caller's handler, fills the text box before those
+        ' handlers read it; Mono raises SelectedValueChanged only after them.
+        AddHandler lbData.SelectedIndexChanged, AddressOf SyncTextBoxToListBox
         AddHandler lbData.Click, AddressOf Collapse
     End Sub
 

@@ -55,7 +55,7 @@ Public Class frmMain
 #End Region
 
 #Region "Tree"
-    Friend Sub FillTree()
+    Private Sub FillTree()
         tvNodes.Nodes.Clear()
         tvNodes.Nodes.Add(New selmelorTreeNode("Collection"))
         AddInfoNodes("Artists", collection.GetArtists(), Function(t) t.@ARTIST)
@@ -289,7 +289,7 @@ Public Class frmMain
     ''' Puts a "Smart Playlists" folder with each smart playlist's current tracks into the playlist
     ''' tree, for Save to write; Save removes it from memory again.
     ''' </summary>
-    Friend Sub AddSmartPlaylistsFolder()
+    Private Sub AddSmartPlaylistsFolder()
         Dim root As XElement = collection.Playlists().FirstOrDefault()
         If root Is Nothing OrElse settings.smartPlaylists.Count = 0 Then Return
         Dim folder As XElement = <NODE TYPE="FOLDER" NAME="Smart Playlists"><SUBNODES COUNT=<%= settings.smartPlaylists.Count %>></SUBNODES></NODE>
@@ -310,7 +310,7 @@ Public Class frmMain
     ''' Save copies the file into the Backup folder first; smart playlists go in only with changes to
     ''' write, since Save drops the folder only when it writes.
     ''' </summary>
-    Private Sub SaveCollection()
+    Friend Sub SaveCollection()
         If collection.IsModified Then AddSmartPlaylistsFolder()
         collection.Save()
     End Sub
@@ -320,14 +320,22 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuExport_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuExport.Click
-        Using f As New frmExportPlaylistAs
-            f.lvData.Columns.Add("Playlist", f.lvData.Width - 4)
-            For Each pl In From p In collection.Playlists() Where p.@TYPE = "PLAYLIST"
-                f.lvData.Items.Add(pl.@NAME).Tag = pl
-            Next
+        Using f As frmExportPlaylistAs = NewExportDialog()
             f.ShowDialog(Me)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' The export dialog with one checkable row per playlist, its Tag the playlist's NODE.
+    ''' </summary>
+    Friend Function NewExportDialog() As frmExportPlaylistAs
+        Dim f As New frmExportPlaylistAs
+        f.lvData.Columns.Add("Playlist", f.lvData.Width - 4)
+        For Each pl In From p In collection.Playlists() Where p.@TYPE = "PLAYLIST"
+            f.lvData.Items.Add(pl.@NAME).Tag = pl
+        Next
+        Return f
+    End Function
 
     Private Sub mnuRelocate_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnuRelocate.Click
         ShowAndReload(New frmRelocateTracks)

@@ -1,0 +1,73 @@
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Each test works on its own copy of Data/collection.nml in a new temporary folder, whose path
+''' stands in for {ROOT}; a.mp3, b.mp3 and c.mp3 are written there with ID3v2 tags, d.mp3 is
+''' missing. The user's settings and trash go into that folder too, and the program's shared state
+''' starts afresh.
+''' </summary>
+Module TestCollection
+    Public root As String
+
+    Function Create() As String
+        root = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+        Environment.SetEnvironmentVariable("XDG_CONFIG_HOME", Path.Combine(root, "config"))
+        Environment.SetEnvironmentVariable("XDG_DATA_HOME", Path.Combine(root, "data"))
+        WriteMp3(Path.Combine(root, "Music", "House", "a.mp3"), "Alpha", "Ann")
+        WriteMp3(Path.Combine(root, "Music", "House", "b.mp3"), "Beta", "Bob")
+        WriteMp3(Path.Combine(root, "Music", "Techno", "c.mp3"), "Gamma", "")
+        Dim fileName As String = Path.Combine(root, "collection.nml")
+        File.WriteAllText(fileName, File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Data", "collection.nml")).Replace("{ROOT}", Key(root)))
+        settings = New AppSettings
+        collection = New NMLFile(fileName)
+        Return fileName
+    End Function
+
+    ''' <summary>
+    ''' A path here in the collection's key form: "/tmp/x" gives "/:tmp/:x".
+    ''' </summary>
+    Function Key(ByVal fileSystemPath As String) As String
+        Return fileSystemPath.Replace("/", "/:")
+    End Function
+
+    Function Track(ByVal title As String) As XElement
+        Return collection.Tracks().Single(Function(t) t.@TITLE = title)
+    End Function
+
+    Function Playlist(ByVal name As String) As XElement
+        Return collection.Playlists().Single(Function(p) p.@NAME = name)
+    End Function
+
+    ''' <summary>
+    ''' Twenty silent MPEG-1 layer III frames under an ID3v2 tag.
+    ''' </summary>
+    Sub WriteMp3(ByVal fileName As String, ByVal title As String, ByVal artist As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(fileName))
+        Dim frame(416) As Byte
+        frame(0) = &HFF : frame(1) = &HFB : frame(2) = &H90 : frame(3) = &H64
+        Using stream As FileStream = File.Create(fileName)
+            For i As Integer = 1 To 20
+                stream.Write(frame, 0, frame.Length)
+            Next
+        End Using
+        Using f As TagLib.File = TagLib.File.Create(fileName)
+            Dim tag As TagLib.Tag = f.GetTag(TagLib.TagTypes.Id3v2, True)
+            tag.Title = title
+            tag.AlbumArtists = {artist}
+            tag.Album = "Demo"
+            tag.Genres = {"House"}
+            f.Save()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Lets the form's posted work run, as the program's message loop would.
+    ''' </summary>
+    Sub Pump(Optional ByVal milliseconds As Integer = 100)
+        Dim until As Date = Date.Now.AddMilliseconds(milliseconds)
+        Do
+            Application.DoEvents()
+            Threading.Thread.Sleep(10)
+        Loop While Date.Now < until
+    End Sub
+End Module

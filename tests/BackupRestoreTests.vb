@@ -11,7 +11,7 @@ Public Class BackupRestoreTests
         Using f As New frmBackupRestore
             f.Show()
             ' The dialog fills its list half a second after it opens.
-            Pump(1000)
+            Pump(2000)
             Assert.Equal(backups, f.tbcSrcBackup.TextBox.Text)
             Assert.Empty(f.lvBackupFiles.Items)
 

@@ -29,6 +29,8 @@ Public Class frmExportPlaylistAs
 
         Cursor = Cursors.Default
         Enabled = True
+        ' The export subs' Close is ignored on a disabled form under Mono.
+        Close()
     End Sub
 
     Private Sub frmExportPlaylistAs_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
@@ -95,7 +97,7 @@ Public Class frmExportPlaylistAs
             strContent = "#EXTM3U" & NewLine & NewLine
 
             For Each xeTrack As XElement In xePlaylist
-                strContent &= String.Format("#EXTINF:{0}:{1} - {2}", _
+                strContent &= String.Format("#EXTINF:{0},{1} - {2}", _
                           xeTrack.<INFO>.@PLAYTIME, _
                           xeTrack.@ARTIST, _
                           xeTrack.@TITLE) & NewLine

@@ -109,6 +109,7 @@ Public Class frmRelocateTracks
                 Application.DoEvents()
             End If
         Next
+        UpdateMissingTracksCount(itemsLeft)
         ' Zero progress hides the status text in Paint and collapses the bar.
         progress = 0
         Me.Invalidate()

@@ -16,6 +16,7 @@ Public Class ExportTests
             f.tbcDstFolder.TextBox.Text = folder
             Assert.True(f.btnOK.Enabled)
             f.btnOK.PerformClick()
+            Assert.False(f.Visible)
         End Using
     End Sub
 
@@ -26,7 +27,7 @@ Public Class ExportTests
         Export(folder, False)
         Dim b As String = Path.Combine(root, "Music", "House", "b.mp3")
         Dim a As String = Path.Combine(root, "Music", "House", "a.mp3")
-        Assert.Equal({"#EXTM3U", "#EXTINF:180:Bob - Beta", b, "#EXTINF:200:Ann - Alpha", a}, File.ReadAllLines(Path.Combine(folder, "Warmup.m3u")).Where(Function(l) l <> ""))
+        Assert.Equal({"#EXTM3U", "#EXTINF:180,Bob - Beta", b, "#EXTINF:200,Ann - Alpha", a}, File.ReadAllLines(Path.Combine(folder, "Warmup.m3u")).Where(Function(l) l <> ""))
         Assert.Equal({"[playlist]", "NumberOfEntries=2", "File1=" & b, "Length1=180", "Title1=Bob - Beta", "File2=" & a, "Length2=200", "Title2=Ann - Alpha", "Version=2"},
                      File.ReadAllLines(Path.Combine(folder, "Warmup.pls")).Where(Function(l) l <> ""))
         Assert.False(File.Exists(Path.Combine(folder, "Peak.m3u")))

@@ -232,7 +232,7 @@ Public Class NMLFile
     ''' Forces a SaveAs
     ''' </summary>
     ''' <param name="fileName"></param>
-    Private Sub ForceSaveAs(fileName As String)
+    Friend Sub ForceSaveAs(fileName As String)
         ' The flag is kept so the forced write does not clear this instance's modified state.
         Dim state = CType(mIsModified, Boolean)
         mIsModified = True

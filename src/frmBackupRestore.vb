@@ -76,7 +76,7 @@ Public Class frmBackupRestore
 
     Private Sub xlbBackup_Click(sender As System.Object, e As System.EventArgs) Handles xlbBackup.Click
         Dim newFileName As String = collection.GetBackupFileName()
-        collection.SaveAs(Path.Combine(backupFolder, newFileName), True)
+        collection.ForceSaveAs(Path.Combine(backupFolder, newFileName))
         LoadAvailableBackups()
     End Sub
 

@@ -15,10 +15,12 @@ Public Class BackupRestoreTests
             Assert.Equal(backups, f.tbcSrcBackup.TextBox.Text)
             Assert.Empty(f.lvBackupFiles.Items)
 
+            collection.DeleteTrack(Track("Gamma"))
             f.xlbBackup.PerformClick()
+            Assert.True(collection.IsModified)
             Dim item As ListViewItem = f.lvBackupFiles.Items.Cast(Of ListViewItem)().Single()
             Assert.Matches("^collection_\d{4}y\d\dm\d\dd_\d\dh\d\dm\d\ds\.nml$", item.Text)
-            Assert.Equal(4, New NMLFile(Path.Combine(backups, item.Text)).Tracks().Count())
+            Assert.Equal(3, New NMLFile(Path.Combine(backups, item.Text)).Tracks().Count())
             Assert.Matches("^\d+\.\d (bytes|KB)$", item.SubItems(2).Text)
 
             item.Selected = True

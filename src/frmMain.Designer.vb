@@ -194,7 +194,7 @@ Partial Class frmMain
         Me.tvNodes.Dock = System.Windows.Forms.DockStyle.Fill
         Me.tvNodes.ForeColor = System.Drawing.Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer))
         Me.tvNodes.FullRowSelect = True
-        Me.tvNodes.HideSelection = False
+        Me.tvNodes.HideSelection = True
         Me.tvNodes.Location = New System.Drawing.Point(0, 0)
         Me.tvNodes.Name = "tvNodes"
         Me.tvNodes.Size = New System.Drawing.Size(240, 537)

@@ -131,6 +131,17 @@ Public Class frmMain
         Return Enumerable.Empty(Of XElement)()
     End Function
 
+    ''' <summary>
+    ''' Whether a node of the refilled tree stands where old stood: the same playlist or smart
+    ''' playlist, the same value under Artists and the like (whose count may differ), otherwise the
+    ''' same text, under a parent that is the same in turn.
+    ''' </summary>
+    Private Shared Function IsSameNode(ByVal node As selmelorTreeNode, ByVal old As selmelorTreeNode) As Boolean
+        If node Is Nothing OrElse old Is Nothing Then Return node Is old
+        Return node.NodeType = old.NodeType AndAlso node.Playlist Is old.Playlist AndAlso node.SmartPlaylist Is old.SmartPlaylist AndAlso
+            If(TypeOf old.Tag Is String, Equals(node.Tag, old.Tag), node.Text = old.Text) AndAlso IsSameNode(node.Parent, old.Parent)
+    End Function
+
     Private Sub tvNodes_AfterSelect(ByVal sender As Object, ByVal e As TreeViewEventArgs) Handles tvNodes.AfterSelect
         ShowTracks()
     End Sub
@@ -177,13 +188,16 @@ Public Class frmMain
     End Function
 
     ''' <summary>
-    ''' After tracks change, smart playlists scan again and the list shows the new state.
+    ''' After tracks change, smart playlists scan again and the tree and list show the new state;
+    ''' the selected node stays selected where it still exists, otherwise Collection is.
     ''' </summary>
     Private Sub TracksChanged()
         For Each spl In settings.smartPlaylists
             spl.Dirtify()
         Next
-        ShowTracks()
+        Dim selected As selmelorTreeNode = tvNodes.SelectedNode
+        FillTree()
+        tvNodes.SelectedNode = If(tvNodes.GetAllNodes().FirstOrDefault(Function(n) IsSameNode(n, selected)), tvNodes.SelectedNode)
     End Sub
 #End Region
 

@@ -53,4 +53,53 @@ Public Class MainWindowTests
             Assert.Same(Track("Beta"), f.lvTracks.Items(0).Tag)
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TrackCommandsRefillTheTreeAndKeepTheSelectedNode()
+        Dim fileName As String = TestCollection.Create()
+        Using f As New frmMain
+            Assert.NotEqual(IntPtr.Zero, f.Handle)
+            Assert.NotEqual(IntPtr.Zero, f.tvNodes.Handle)
+            Assert.NotEqual(IntPtr.Zero, f.lvTracks.Handle)
+            f.AddColumns(f.lvTracks)
+            f.OpenCollection(fileName)
+            Pump()
+            f.lvTracks.Items.Cast(Of ListViewItem)().Single(Function(i) i.Tag Is Track("Gamma")).Selected = True
+            f.mnuRemove.PerformClick()
+            Pump()
+            Assert.Equal({"Ann (1)", "Bob (1)", "Dan (1)"}, From n As TreeNode In Node(f.tvNodes.Nodes, "Artists").Nodes Select n.Text)
+            Assert.Same(f.tvNodes.Nodes(0), f.tvNodes.SelectedNode)
+
+            f.tvNodes.SelectedNode = Node(f.tvNodes.Nodes, "Genres", "Techno (1)")
+            Pump()
+            f.lvTracks.Items(0).Selected = True
+            Dim warmup As ToolStripItem = f.mnuAddToPlaylist.DropDownItems.Cast(Of ToolStripItem)().Single(Function(i) i.Text = "Warmup")
+            warmup.PerformClick()
+            Pump()
+            Assert.Equal({"Beta", "Alpha", "Delta"}, From t In f.NodeTracks(Node(f.tvNodes.Nodes, "Playlists", "Warmup")) Select t.@TITLE)
+            Assert.Same(Node(f.tvNodes.Nodes, "Genres", "Techno (1)"), f.tvNodes.SelectedNode)
+            Assert.Equal({"Delta"}, From i As ListViewItem In f.lvTracks.Items Select i.SubItems(1).Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSelectedNodeIsLightTextOnDarkWithoutTheFocus()
+        Dim fileName As String = TestCollection.Create()
+        Using f As New frmMain
+            Assert.NotEqual(IntPtr.Zero, f.Handle)
+            Assert.NotEqual(IntPtr.Zero, f.tvNodes.Handle)
+            f.OpenCollection(fileName)
+            f.tvNodes.SelectedNode = Node(f.tvNodes.Nodes, "Genres")
+            Assert.False(f.tvNodes.Focused)
+            Using picture As New Drawing.Bitmap(f.tvNodes.Width, f.tvNodes.Height)
+                f.tvNodes.DrawToBitmap(picture, New Drawing.Rectangle(Drawing.Point.Empty, picture.Size))
+                ' Inside the node's text box, whose border is the tree's own background.
+                Dim row As Drawing.Rectangle = CType(f.tvNodes.SelectedNode, TreeNode).Bounds
+                row.Inflate(-1, -1)
+                Dim brightness = (From x In Enumerable.Range(row.Left, row.Width) From y In Enumerable.Range(row.Top, row.Height) Select picture.GetPixel(x, y).GetBrightness()).ToList()
+                Assert.Contains(brightness, Function(b) b < 0.3)
+                Assert.Contains(brightness, Function(b) b > 0.7)
+            End Using
+        End Using
+    End Sub
 End Class

@@ -20,7 +20,7 @@ Public Class NMLFileTests
     End Sub
 
     <Fact>
-    Public Sub TraktorDateToDateReadsTheReleaseDate()
+    Public Sub ReleaseDateReadsYearMonthDayOrNothingWhenMissing()
         TestCollection.Create()
         Assert.Equal(New Date(2010, 3, 5), NMLFile.TraktorDateToDate(Track("Alpha")))
         Assert.Equal(Date.MinValue, NMLFile.TraktorDateToDate(Track("Gamma")))

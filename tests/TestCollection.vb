@@ -61,6 +61,18 @@ Module TestCollection
     End Sub
 
     ''' <summary>
+    ''' A form's private method or field, for what its handler does with the answer of a file or
+    ''' folder dialog that a test cannot give.
+    ''' </summary>
+    Sub CallPrivate(ByVal target As Object, ByVal name As String, ByVal ParamArray args() As Object)
+        target.GetType().GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(target, args)
+    End Sub
+
+    Function PrivateField(ByVal target As Object, ByVal name As String) As Reflection.FieldInfo
+        Return target.GetType().GetField(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+    End Function
+
+    ''' <summary>
     ''' Lets the form's posted work run, as the program's message loop would.
     ''' </summary>
     Sub Pump(Optional ByVal milliseconds As Integer = 100)

@@ -55,7 +55,11 @@ Public Class frmMain
 #End Region
 
 #Region "Tree"
-    Private Sub FillTree()
+    ''' <summary>
+    ''' Builds the tree anew and selects the node that stands where selected, a node of the old
+    ''' tree, stood, or else Collection.
+    ''' </summary>
+    Private Sub FillTree(Optional ByVal selected As selmelorTreeNode = Nothing)
         tvNodes.Nodes.Clear()
         tvNodes.Nodes.Add(New selmelorTreeNode("Collection"))
         AddInfoNodes("Artists", collection.GetArtists(), Function(t) t.@ARTIST)
@@ -79,7 +83,7 @@ Public Class frmMain
         For Each spl In settings.smartPlaylists
             AddSmartPlaylistNode(spl)
         Next
-        tvNodes.SelectedNode = tvNodes.Nodes(0)
+        tvNodes.SelectedNode = If(tvNodes.GetAllNodes().FirstOrDefault(Function(n) IsSameNode(n, selected)), tvNodes.Nodes(0))
     End Sub
 
     ''' <summary>
@@ -195,9 +199,7 @@ Public Class frmMain
         For Each spl In settings.smartPlaylists
             spl.Dirtify()
         Next
-        Dim selected As selmelorTreeNode = tvNodes.SelectedNode
-        FillTree()
-        tvNodes.SelectedNode = If(tvNodes.GetAllNodes().FirstOrDefault(Function(n) IsSameNode(n, selected)), tvNodes.SelectedNode)
+        FillTree(tvNodes.SelectedNode)
     End Sub
 #End Region
 

@@ -46,7 +46,7 @@ Public Class selmelorTreeView
         If IsRunningMono() Then
             If Me.DrawMode <> TreeViewDrawMode.Normal Then
                 Me.DrawMode = TreeViewDrawMode.Normal
-
+                Me.Invalidate()
             End If
             Return
         End If

@@ -102,4 +102,25 @@ Public Class MainWindowTests
             End Using
         End Using
     End Sub
+
+    <Fact>
+    Public Sub TheFirstNodeIsReadableOnScreenOnceTheWindowOpens()
+        Dim fileName As String = TestCollection.Create()
+        ' The main window's Load asks for a file, so its tree opens in a window of its own.
+        Using f As New frmMain, host As New Form
+            Assert.NotEqual(IntPtr.Zero, f.Handle)
+            f.OpenCollection(fileName)
+            host.Controls.Add(f.tvNodes)
+            host.Show()
+            Pump(1000)
+            Dim row As Drawing.Rectangle = f.tvNodes.RectangleToScreen(CType(f.tvNodes.Nodes(0), TreeNode).Bounds)
+            row.Inflate(-1, -1)
+            Using picture As New Drawing.Bitmap(row.Width, row.Height), g As Drawing.Graphics = Drawing.Graphics.FromImage(picture)
+                g.CopyFromScreen(row.Location, Drawing.Point.Empty, row.Size)
+                Dim brightness = (From x In Enumerable.Range(0, row.Width) From y In Enumerable.Range(0, row.Height) Select picture.GetPixel(x, y).GetBrightness()).ToList()
+                ' Its text stands out from the background; a blank box is one colour.
+                Assert.InRange(brightness.Max() - brightness.Min(), 0.3, 1)
+            End Using
+        End Using
+    End Sub
 End Class

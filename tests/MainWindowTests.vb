@@ -8,6 +8,10 @@ Public Class MainWindowTests
         Return If(path.Length = 1, found, Node(found.Nodes, path.Skip(1).ToArray()))
     End Function
 
+    Private Shared Function PixelBrightness(ByVal picture As Drawing.Bitmap, ByVal area As Drawing.Rectangle) As List(Of Single)
+        Return (From x In Enumerable.Range(area.Left, area.Width) From y In Enumerable.Range(area.Top, area.Height) Select picture.GetPixel(x, y).GetBrightness()).ToList()
+    End Function
+
     <Fact>
     Public Sub OpeningACollectionFillsTheTreeWithItsPlaylists()
         Dim fileName As String = TestCollection.Create()
@@ -96,7 +100,7 @@ Public Class MainWindowTests
                 ' Inside the node's text box, whose border is the tree's own background.
                 Dim row As Drawing.Rectangle = CType(f.tvNodes.SelectedNode, TreeNode).Bounds
                 row.Inflate(-1, -1)
-                Dim brightness = (From x In Enumerable.Range(row.Left, row.Width) From y In Enumerable.Range(row.Top, row.Height) Select picture.GetPixel(x, y).GetBrightness()).ToList()
+                Dim brightness As List(Of Single) = PixelBrightness(picture, row)
                 Assert.Contains(brightness, Function(b) b < 0.3)
                 Assert.Contains(brightness, Function(b) b > 0.7)
             End Using
@@ -117,7 +121,7 @@ Public Class MainWindowTests
             row.Inflate(-1, -1)
             Using picture As New Drawing.Bitmap(row.Width, row.Height), g As Drawing.Graphics = Drawing.Graphics.FromImage(picture)
                 g.CopyFromScreen(row.Location, Drawing.Point.Empty, row.Size)
-                Dim brightness = (From x In Enumerable.Range(0, row.Width) From y In Enumerable.Range(0, row.Height) Select picture.GetPixel(x, y).GetBrightness()).ToList()
+                Dim brightness As List(Of Single) = PixelBrightness(picture, New Drawing.Rectangle(Drawing.Point.Empty, row.Size))
                 ' Its text stands out from the background; a blank box is one colour.
                 Assert.InRange(brightness.Max() - brightness.Min(), 0.3, 1)
             End Using

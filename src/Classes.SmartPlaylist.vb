@@ -108,10 +108,11 @@ Public Class SmartPlaylist
     Public Function Process(collection As NMLFile, Optional force As Boolean = False, Optional tracks As IEnumerable(Of XElement) = Nothing) As IEnumerable(Of XElement)
         If mIsDirty OrElse force Then
             ' A full rescan happens when dirty, when the cache is empty, or when no tracks are
-            ' passed. Otherwise only the passed tracks are dropped from the cache and tested
-            ' again, and they are re-added if they still match.
+            ' passed; it empties the cache first. Otherwise only the passed tracks are dropped
+            ' from the cache and tested again, and they are re-added if they still match.
             If mIsDirty OrElse mTracks.Count = 0 OrElse tracks Is Nothing Then
                 tracks = collection.Tracks()
+                mTracks.Clear()
             Else
                 For Each track In tracks
                     mTracks.Remove(track)
@@ -268,14 +269,14 @@ Public Class SmartPlaylist
 
     Private Sub ProcessBoolean(c As Condition, track As XElement)
 
+        ' An empty value takes the comparer's text, as the dialog stores it.
         If c.Value = "" Then
-            c.Value = c.Result
+            c.Value = c.Comparer
         End If
 
         Dim fileexists = IO.File.Exists(NMLFile.GetTrackFileName(track, True))
-        ' Only the exact text "Yes" requires the file to exist. Any other value requires it to be
-        ' missing.
-        Dim value As Boolean = c.Value = "Yes"
+        ' The comparer decides: "Yes" requires the file to exist, "No" requires it to be missing.
+        Dim value As Boolean = c.Comparer = mComparers(mFields(c.FieldName))(0) '= "Yes"
 
         ' compare subject with value
         c.Result = fileexists = value

@@ -145,11 +145,8 @@ Public Class NMLFile
                 Where track.<PRIMARYKEY>.@KEY = fileName
                 Select track
         For Each track In q
-            ' Because entry is ByRef, the caller's variable ends up pointing at the last
-            ' matching playlist ENTRY, not at the collection entry, whenever any playlist
-            ' refers to the track.
-            entry = track
-            entry.<PRIMARYKEY>.@KEY = newFileName
+            ' The caller's entry stays the collection entry; only the playlist keys change.
+            track.<PRIMARYKEY>.@KEY = newFileName
         Next
 
         collection.IsModified = True
@@ -193,7 +190,8 @@ Public Class NMLFile
             If File.Exists(backupFile) Then File.Delete(backupFile)
             ' The file on disk is copied before it is overwritten, so the backup holds the
             ' last saved state. File.Copy will not overwrite, hence the delete above.
-            File.Copy(mFileName, backupFile)
+            ' A collection made in memory has no file yet, so there is nothing to back up.
+            If File.Exists(mFileName) Then File.Copy(mFileName, backupFile)
             mCollection.Save(mFileName)
             ' The written file has no "Smart Playlists" folder, since it was removed at load.
             ' This drops one added since then.
@@ -281,7 +279,8 @@ Public Class NMLFile
     ''' <param name="after">Entrada de la lista de reproducción después la que se insertará la pista</param>
     Public Sub InsertTrack(playlist As XElement, file As String, Optional after As XElement = Nothing)
         'Obtiene los datos del TAG del archivo especificado
-        Dim tagData As Tag = CType(TagLib.File.Create(file).GetTag(TagLib.TagTypes.Id3v2), Tag)
+        ' The file's tags taken together, so a file with no Id3v2 tag (FLAC, M4A) is read too.
+        Dim tagData As TagLib.Tag = TagLib.File.Create(file).Tag
 
         'Obtiene datos del archivo multimedia
         Dim fileName = IO.Path.GetFileName(file)
@@ -299,8 +298,7 @@ Public Class NMLFile
         If q.Count > 0 Then
             entry = q(0)
         Else
-            ' ARTIST is filled from the album artist of the Id3v2 tag, not from the
-            ' performers.
+            ' ARTIST is filled from the album artist of the tag, not from the performers.
             Dim newTrack As XElement = <ENTRY TITLE=<%= tagData.Title %> ARTIST=<%= tagData.FirstAlbumArtist %>>
                                                <LOCATION DIR=<%= subdirectory %> FILE=<%= fileName %> VOLUME=<%= volume %>></LOCATION>
                                                <ALBUM TITLE=<%= tagData.Album %>></ALBUM>
@@ -381,9 +379,9 @@ Public Class NMLFile
     ''' <returns>the playlist track entry</returns>
     ''' <remarks></remarks>
     Public Function PlaylistEntryToCollectionEntry(entry As XElement) As XElement
-        ' LOCATION is read from entry, so entry needs a LOCATION child. A bare playlist ENTRY
-        ' gives an empty name here.
-        Dim fileName As String = GetTrackFileName(entry, True)
+        ' A playlist ENTRY holds its track's key in PRIMARYKEY; an entry with a LOCATION child
+        ' gives the same key from it.
+        Dim fileName As String = If(entry.<PRIMARYKEY>.@KEY, GetTrackFileName(entry)).Replace("/:", Path.DirectorySeparatorChar)
         Dim fname = System.IO.Path.GetFileName(fileName)
         Dim volume = Path.GetPathRoot(fileName).TrimEnd(Path.DirectorySeparatorChar)
         Dim subdirectory = String.Concat(Path.GetDirectoryName(fileName).Substring(volume.Length).Replace(Path.DirectorySeparatorChar, "/:"), "/:")

@@ -3,12 +3,14 @@ Imports System.IO
 Public Class frmBackupRestore
     Private backupFolder As String
     Private apeSecondaryProcess As Process
+    ' Held here so the timer is not collected before it fires.
+    Private myTimer As System.Threading.Timer
 
     Private Sub frmBackupRestore_Load(sender As Object, e As System.EventArgs) Handles Me.Load
         AddHandler tbcSrcBackup.TextBox.TextChanged, AddressOf HandleFolderChanged
         ' One-shot timer: fires once after 500 ms and never repeats. Its callback runs off the UI
         ' thread.
-        Dim myTimer As New System.Threading.Timer(New System.Threading.TimerCallback(AddressOf Init), Nothing, 500, System.Threading.Timeout.Infinite)
+        myTimer = New System.Threading.Timer(New System.Threading.TimerCallback(AddressOf Init), Nothing, 500, System.Threading.Timeout.Infinite)
     End Sub
     Private Sub Init()
         ' Controls may only be touched on the UI thread, so the setup is marshalled back to it.
@@ -39,7 +41,8 @@ Public Class frmBackupRestore
         lvBackupFiles.Items.Clear()
 
         Dim dataWithUnit As DataWithUnit
-        For Each item In thatDir.GetFiles("*.nml")
+        ' A folder that does not exist (yet) lists no backups.
+        For Each item In If(thatDir.Exists, thatDir.GetFiles("*.nml"), New FileInfo() {})
             With lvBackupFiles.Items.Add(item.Name)
                 .SubItems.Add(String.Format("{0:MMM d, yy h:mm:ss tt}", item.CreationTime))
                 dataWithUnit = ToBytesWithUnits(item.Length)
@@ -76,6 +79,7 @@ Public Class frmBackupRestore
 
     Private Sub xlbBackup_Click(sender As System.Object, e As System.EventArgs) Handles xlbBackup.Click
         Dim newFileName As String = collection.GetBackupFileName()
+        Directory.CreateDirectory(backupFolder)
         collection.ForceSaveAs(Path.Combine(backupFolder, newFileName))
         LoadAvailableBackups()
     End Sub
@@ -86,7 +90,8 @@ Public Class frmBackupRestore
             info = item.tag
             My.Computer.FileSystem.DeleteFile(info.FullName,
                                               FileIO.UIOption.AllDialogs,
-                                              FileIO.RecycleOption.SendToRecycleBin)
+                                              FileIO.RecycleOption.SendToRecycleBin,
+                                              FileIO.UICancelOption.DoNothing)
         Next
         LoadAvailableBackups()
     End Sub
@@ -136,11 +141,17 @@ Public Class frmBackupRestore
             f.lvData.Visible = False
             f.chkDontShowAgain.Visible = False
             If f.ShowDialog(Me) = System.Windows.Forms.DialogResult.Yes Then
-                ' CopyTo is called without overwrite, so the current file must be gone before the
-                ' copy.
-                My.Computer.FileSystem.DeleteFile(collection.FileName, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin)
+                ' The backup is copied beside the collection first, so a failed copy leaves the
+                ' collection in place. The copy takes the collection's name once that is gone; a
+                ' cancelled delete keeps the collection and drops the copy.
                 Dim i As FileInfo = CType(lvBackupFiles.SelectedItems.Item(0).Tag, FileInfo)
-                i.CopyTo(collection.FileName)
+                Dim copy As FileInfo = i.CopyTo(collection.FileName & ".restore", True)
+                My.Computer.FileSystem.DeleteFile(collection.FileName, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
+                If File.Exists(collection.FileName) Then
+                    copy.Delete()
+                    Return
+                End If
+                copy.MoveTo(collection.FileName)
                 ' OK tells the caller a restore happened. Close alone returns Cancel.
                 Me.DialogResult = System.Windows.Forms.DialogResult.OK
                 Me.Close()

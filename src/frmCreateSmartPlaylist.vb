@@ -83,6 +83,7 @@ Public Class frmCreateSmartPlaylist
 
     Private Sub RemoveCondition(ByVal sender As Condition)
         Me.pnlConditions.Controls.Remove(sender)
+        sender.Dispose()
         Me.RepositionConditions()
         Me.pnlConditions.ScrollControlIntoView(Me.pnlConditions.Controls.Item(Me.pnlConditions.Controls.Count - 1))
     End Sub
@@ -105,43 +106,44 @@ Public Class frmCreateSmartPlaylist
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
-        ' SmartPlaylist must be set before OK is clicked. The object is changed here even when a
-        ' check below keeps the dialog open.
-        Me.mSmartPlaylist.Name = Me.tbcName.TextBox.Text
-        Me.mSmartPlaylist.Description = Me.tbcDescription.TextBox.Text
-        Me.mSmartPlaylist.Conditions.Clear()
+        ' SmartPlaylist must be set before OK is clicked. The rules are gathered first, and the
+        ' object is changed only once the checks below pass, so Cancel leaves it as it was.
+        Dim conditions As New List(Of SmartPlaylist.Condition)
 
         For Each cond As Condition In (From ctrl In Me.pnlConditions.Controls.Cast(Of Object) Where TypeOf ctrl Is Condition Select ctrl)
             ' Rows with no field or no comparer are skipped, so an empty row does not count toward
             ' the one-rule minimum.
             If cond.cbcField.TextBox.Text = "" OrElse cond.cbcComparer.TextBox.Text = "" Then Continue For
             If cond.tbcValue.Visible Then
-                Me.mSmartPlaylist.Conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, cond.tbcValue.TextBox.Text))
+                conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, cond.tbcValue.TextBox.Text))
             ElseIf cond.xfxrRating.Visible Then
-                Me.mSmartPlaylist.Conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, CStr(cond.xfxrRating.Value)))
+                conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, CStr(cond.xfxrRating.Value)))
             ElseIf cond.lvData.Visible Then
                 Dim values As New List(Of String)
                 For Each lvi As ListViewItem In cond.lvData.CheckedItems
                     values.Add(lvi.Text)
                 Next
-                Me.mSmartPlaylist.Conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, values))
+                conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, values))
             Else
                 ' A Boolean comparer has no value control, so the comparer text is stored as the
                 ' value.
                 If cond.ComparerType Is GetType(Boolean) Then
-                    Me.mSmartPlaylist.Conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, cond.cbcComparer.TextBox.Text))
+                    conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, cond.cbcComparer.TextBox.Text))
                 End If
             End If
         Next cond
 
-        If Me.mSmartPlaylist.Name = "" Then
+        If Me.tbcName.TextBox.Text = "" Then
             MsgBox("You need to specify a name for the Smart Playlist", MsgBoxStyle.Information, "Invalid Smart Playlist Data")
             Exit Sub
         End If
-        If Me.mSmartPlaylist.Conditions.Count = 0 Then
+        If conditions.Count = 0 Then
             MsgBox("You need to specify at least one condition", MsgBoxStyle.Information, "Invalid Smart Playlist Data")
             Exit Sub
         End If
+        Me.mSmartPlaylist.Name = Me.tbcName.TextBox.Text
+        Me.mSmartPlaylist.Description = Me.tbcDescription.TextBox.Text
+        Me.mSmartPlaylist.Conditions = conditions
 
         For Each c As SmartPlaylist.Condition In Me.mSmartPlaylist.Conditions
             ' After OK, every rule has a non-null Values list.

@@ -107,6 +107,7 @@ Public Class frmID3TagEditor
             tbcFilePath.TextBox.Text = System.IO.Path.GetDirectoryName(filePath)
             tbcFileName.TextBox.Text = System.IO.Path.GetFileNameWithoutExtension(filePath)
             tbcFileExtension.TextBox.Text = System.IO.Path.GetExtension(filePath).Replace(".", "")
+            tbcFileName.TextBox.ReadOnly = False
         Else
             tbcFilePath.TextBox.Text = "(multiple tracks)"
             ' A rename only happens for a single track, so the name box is locked when several
@@ -264,6 +265,47 @@ Public Class frmID3TagEditor
     End Sub
 
     Private Function ApplyChanges() As Boolean
+        ' A single track is renamed before any field is written, so an invalid name or a failed
+        ' rename leaves the entries as they were.
+        ' The key that the first entry has in playlists.
+        Dim oldFileName As String = NMLFile.GetTrackFileName(mEntries(0))
+
+        ' Validate FileName
+        Dim newFileName = String.Format("{0}.{1}", tbcFileName.TextBox.Text, tbcFileExtension.TextBox.Text)
+        ' These characters are not allowed in Windows file names. The folder is read-only, so only
+        ' the name is checked.
+        For Each chr As Char In "\/:*?""<>|"
+            If newFileName.Contains(chr) Then
+                MsgBox(String.Concat("The file name cannot contain the '", chr, "' character"), MsgBoxStyle.Information, "Invalid File Name")
+                Return False
+            End If
+        Next
+        Dim newPath = String.Format("{0}{1}{2}", tbcFilePath.TextBox.Text, System.IO.Path.DirectorySeparatorChar, newFileName)
+
+        ' Rename File in NML, if necessary. With several tracks nothing is renamed, and the
+        ' file-name boxes, empty and read-only then, are ignored.
+        If mEntries.Count = 1 AndAlso Not mEntries(0).<LOCATION>.@FILE = newFileName Then
+            ' Rename File on HDD, if necessary. A name that is taken or a locked file keeps the
+            ' dialog open, and the playlists keep the old key.
+            Try
+                System.IO.File.Move(NMLFile.GetTrackFileName(mEntries(0), True), newPath)
+            Catch ex As Exception When TypeOf ex Is System.IO.IOException OrElse TypeOf ex Is UnauthorizedAccessException
+                MsgBox(ex.Message, MsgBoxStyle.Information, "Invalid File Name")
+                Return False
+            End Try
+
+            ' Update Playlist-Info
+            For Each trk In From t In collection.Playlists()...<PLAYLIST>...<ENTRY> Where t.<PRIMARYKEY>.@KEY = oldFileName
+                ' Playlist keys use "/:" in place of each separator, so "C:\Music\a.mp3" becomes
+                ' "C:/:Music/:a.mp3".
+                trk.<PRIMARYKEY>.@KEY = newPath.Replace(System.IO.Path.DirectorySeparatorChar, "/:")
+            Next
+
+            ' Set only after Move returns, so a move that throws leaves the entry pointing at the
+            ' old file.
+            mEntries(0).<LOCATION>.@FILE = newFileName
+        End If
+
         ' Only checked fields are written. Unchecked fields keep each entry's own value.
         For Each entry In mEntries
             If chkTitle.Checked Then entry.@TITLE = tbcTitle.TextBox.Text
@@ -287,40 +329,6 @@ Public Class frmID3TagEditor
             If chkComment2.Checked Then entry.<INFO>.@RATING = tbcComment2.TextBox.Text
             If chkImported.Checked Then entry.<INFO>.@IMPORT_DATE = String.Format("{0}/{1}/{2}", tbcImportedYear.TextBox.Text, tbcImportedMonth.TextBox.Text, tbcImportedDay.TextBox.Text)
         Next
-
-        ' With several tracks nothing is renamed, and the file-name boxes are ignored.
-        If mEntries.Count > 1 Then Return True
-
-        ' Takes the LOCATION of the first entry, which is the only one here.
-        Dim oldFileName As String = System.IO.Path.GetFileName(mEntries.<LOCATION>.@FILE)
-
-        ' Validate FileName
-        Dim newFileName = String.Format("{0}.{1}", tbcFileName.TextBox.Text, tbcFileExtension.TextBox.Text)
-        ' These characters are not allowed in Windows file names. The folder is read-only, so only
-        ' the name is checked.
-        For Each chr As Char In "\/:*?""<>|"
-            If newFileName.Contains(chr) Then
-                MsgBox(String.Concat("The file name cannot contain the '", chr, "' character"), MsgBoxStyle.Information, "Invalid File Name")
-                Return False
-            End If
-        Next
-        Dim newPath = String.Format("{0}{1}{2}", tbcFilePath.TextBox.Text, System.IO.Path.DirectorySeparatorChar, newFileName)
-
-        ' Rename File in NML, if necessary
-        If Not mEntries(0).<LOCATION>.@FILE = newFileName Then
-            ' Update Playlist-Info
-            For Each trk In From t In collection.Playlists()...<PLAYLIST>...<ENTRY> Where t.<PRIMARYKEY>.@KEY.EndsWith(oldFileName)
-                ' Playlist keys use "/:" in place of each separator, so "C:\Music\a.mp3" becomes
-                ' "C:/:Music/:a.mp3".
-                trk.<PRIMARYKEY>.@KEY = newPath.Replace(System.IO.Path.DirectorySeparatorChar, "/:")
-            Next
-
-            ' Rename File on HDD, if necessary
-            System.IO.File.Move(NMLFile.GetTrackFileName(mEntries(0), True), newPath)
-            ' Set only after Move returns, so a move that throws leaves the entry pointing at the
-            ' old file.
-            mEntries(0).<LOCATION>.@FILE = newFileName
-        End If
 
         Return True
     End Function
@@ -351,6 +359,8 @@ Public Class frmID3TagEditor
             If Not System.IO.File.Exists(fileName) Then Continue For
 
             Dim id3v2Tag As Id3v2.Tag = CType(TagLib.File.Create(fileName).GetTag(TagTypes.Id3v2), Id3v2.Tag)
+            ' A file without an Id3v2 tag has nothing to read.
+            If id3v2Tag Is Nothing Then Continue For
             ' With force, each file overwrites the box, so with several files the last readable
             ' one wins. Controls already marked as conflicting stay blank.
             SetData(tbcTitle, id3v2Tag.Title, True)
@@ -382,7 +392,8 @@ Public Class frmID3TagEditor
             If Not System.IO.File.Exists(fileName) Then Continue For
 
             Dim file As TagLib.File = TagLib.File.Create(fileName)
-            Dim id3v2Tag As Id3v2.Tag = CType(file.GetTag(TagTypes.Id3v2), Id3v2.Tag)
+            ' A file without an Id3v2 tag gets one.
+            Dim id3v2Tag As Id3v2.Tag = CType(file.GetTag(TagTypes.Id3v2, True), Id3v2.Tag)
 
             If chkTitle.Checked Then id3v2Tag.Title = tbcTitle.TextBox.Text
             If chkRelease.Checked Then id3v2Tag.Album = cbcReleases.TextBox.Text

@@ -19,6 +19,7 @@ Public Class frmRelocateTracks
         settings.rmtWindowLocation = Me.Location
         settings.rmtWindowSize = Me.Size
         settings.rmtSplit = scPanel.SplitterDistance
+        RemoveHandler f.DoneAddingItems, AddressOf DoneAddingItems
     End Sub
 
     Private Sub frmRelocateTracks_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -83,7 +84,6 @@ Public Class frmRelocateTracks
 
         Me.Cursor = Cursors.AppStarting
         For Each mItem As ListViewItem In missingItems
-            If mItem.SubItems(1).Text.Contains("stand") Then Stop
             For Each newLocation As String In newLocations
                 Dim e As XElement = mItem.Tag
                 ' The FILE attribute of the track's LOCATION element is joined to the candidate
@@ -98,7 +98,7 @@ Public Class frmRelocateTracks
             ' Integer assignment rounds it.
             If mItem.Index Mod 100 = 0 Then
                 curItem = mItem
-                progress = mItem.Index / totalRows * 100
+                progress = mItem.Index / lvTracks.Items.Count * 100
                 ' Only rows near the top visible item are repainted, so rows far off screen do not
                 ' cost a full refresh.
                 If mItem.Index >= lvTracks.TopItem.Index AndAlso mItem.Index <= lvTracks.TopItem.Index + 100 Then
@@ -219,7 +219,11 @@ Public Class frmRelocateTracks
         End If
 
         For Each f As DirectoryInfo In lt.GetDirectories
-            AddRecursiveFolders(f.FullName)
+            ' A subfolder that may not be read is passed over with its own subfolders.
+            Try
+                AddRecursiveFolders(f.FullName)
+            Catch ex As UnauthorizedAccessException
+            End Try
         Next
     End Sub
 

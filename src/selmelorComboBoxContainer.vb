@@ -66,6 +66,8 @@ Public Class selmelorComboBoxContainer
     ''' yet.
     ''' </summary>
     Private Sub NowPlaying_HandleCreated() Handles Me.HandleCreated
+        ' A recreated handle keeps the popup that the first one made, and its Closing hook.
+        If frm IsNot Nothing Then Return
         Try
             CreateForm()
 
@@ -151,10 +153,10 @@ Public Class selmelorComboBoxContainer
 
     Public Sub SetItems(ByVal items As List(Of String))
 
+        ' The new items replace the earlier ones, in the list as in the completions.
+        lbData.Items.Clear()
         lbData.Items.AddRange(items.ToArray)
 
-        ' A fresh collection replaces earlier completions, but the list box items above are
-        ' appended, so repeated calls add duplicate list entries.
         tbcCtrl.TextBox.AutoCompleteCustomSource = New AutoCompleteStringCollection
         tbcCtrl.TextBox.AutoCompleteCustomSource.AddRange(items.ToArray)
 

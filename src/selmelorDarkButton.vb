@@ -45,9 +45,8 @@ Public Class selmelorDarkButton
     Protected Overrides Sub OnPaint(ByVal pevent As System.Windows.Forms.PaintEventArgs)
 
         Dim g As Graphics = pevent.Graphics
-        ' The mouse handlers invalidate the whole control, so the clip matches the client area on
-        ' those repaints.
-        Dim rect As Rectangle = pevent.ClipRectangle
+        ' The whole control is drawn on every paint, also when only part of it is invalidated.
+        Dim rect As Rectangle = Me.ClientRectangle
 
         ' Keeps the right and bottom frame lines inside the control, since DrawRectangle draws one
         ' pixel beyond Width and Height.

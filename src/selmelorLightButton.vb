@@ -51,7 +51,8 @@ Public Class selmelorLightButton
         Dim rect As Rectangle
 
         g = pevent.Graphics
-        rect = pevent.ClipRectangle
+        ' The whole control is drawn on every paint, also when only part of it is invalidated.
+        rect = Me.ClientRectangle
 
         rect.Width -= 1
         rect.Height -= 1
@@ -97,14 +98,14 @@ Public Class selmelorLightButton
 
                 ' Subsitute the liner gradient
                 Using lb1 As New LinearGradientBrush(New Point(0, 0), New Point(0, rect.Bottom \ 2 + 1), Color.FromArgb(235, 221, 180), Color.FromArgb(226, 212, 171))
-                    ' For a 24 px high full repaint, rect.Bottom is 23. The top band covers rows 0
-                    ' to 11, and the lower band starts at row 11 with height 11, so the bands
-                    ' share a row and leave no seam.
+                    ' For a 24 px high button, rect.Bottom is 23. The top band covers rows 0 to 11,
+                    ' and the lower band starts at row 11 with height 12, so the bands share a row
+                    ' and leave no seam, and fill every row above the bottom border.
                     g.FillRectangle(lb1, 0, 0, rect.Width, rect.Bottom \ 2 + 1)
                 End Using
 
                 Using lb2 As New LinearGradientBrush(New Point(0, rect.Bottom \ 2), New Point(0, rect.Bottom), Color.FromArgb(221, 205, 159), Color.FromArgb(211, 195, 150))
-                    g.FillRectangle(lb2, 0, rect.Bottom \ 2, rect.Width, rect.Bottom \ 2)
+                    g.FillRectangle(lb2, 0, rect.Bottom \ 2, rect.Width, rect.Bottom - rect.Bottom \ 2)
                 End Using
 
             Catch

@@ -16,7 +16,7 @@ Public Class selmelorMinMax
     End Sub
 
     ''' <summary>
-    ''' Left empty so the background is never erased first: OnPaint fills the clip rectangle itself,
+    ''' Left empty so the background is never erased first: OnPaint fills the control itself,
     ''' and an erase here would only add flicker.
     ''' </summary>
     Protected Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
@@ -27,7 +27,8 @@ Public Class selmelorMinMax
 
     Protected Overrides Sub OnPaint(ByVal pevent As System.Windows.Forms.PaintEventArgs)
         Dim g As Graphics = pevent.Graphics
-        Dim rect As Rectangle = pevent.ClipRectangle
+        ' The whole control is drawn on every paint, also when only part of it is invalidated.
+        Dim rect As Rectangle = Me.ClientRectangle
         ' DrawRectangle covers Width+1 by Height+1 pixels, so shrinking by one keeps the right and
         ' bottom border edges inside the area.
         rect.Width -= 1
@@ -35,6 +36,7 @@ Public Class selmelorMinMax
 
         Dim bPen As New Pen(Color.FromArgb(160, 162, 165), 1)
         Dim bBrush As SolidBrush
+        Dim pBrush As New SolidBrush(bPen.Color)
 
         If isMouseIsOver Then
             bBrush = New SolidBrush(Color.FromArgb(71, 76, 77))
@@ -45,12 +47,14 @@ Public Class selmelorMinMax
         g.FillRectangle(bBrush, rect)
         g.DrawRectangle(bPen, rect)
 
-        g.FillPolygon(New SolidBrush(bPen.Color), New Point() {New Point(2, 2), New Point(5, 2), New Point(2, 5)})
-        g.FillPolygon(New SolidBrush(bPen.Color), New Point() {New Point(14, 2), New Point(11, 2), New Point(14, 5)})
-        g.FillPolygon(New SolidBrush(bPen.Color), New Point() {New Point(2, 14), New Point(5, 14), New Point(2, 10)})
-        g.FillPolygon(New SolidBrush(bPen.Color), New Point() {New Point(14, 14), New Point(10, 14), New Point(14, 10)})
+        g.FillPolygon(pBrush, New Point() {New Point(2, 2), New Point(5, 2), New Point(2, 5)})
+        g.FillPolygon(pBrush, New Point() {New Point(14, 2), New Point(11, 2), New Point(14, 5)})
+        g.FillPolygon(pBrush, New Point() {New Point(2, 14), New Point(5, 14), New Point(2, 10)})
+        g.FillPolygon(pBrush, New Point() {New Point(14, 14), New Point(10, 14), New Point(14, 10)})
 
         bBrush.Dispose()
+        pBrush.Dispose()
+        bPen.Dispose()
     End Sub
 
     ''' <summary>

@@ -108,7 +108,8 @@ Public Class selmelorPlayer
 
 #Region "Mouse interactions"
     Private Sub selmelorPlayer_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseDown
-        If e.Button = Windows.Forms.MouseButtons.Left Then
+        ' Only a click on the tracker band seeks.
+        If e.Button = Windows.Forms.MouseButtons.Left AndAlso trackerArea.Contains(e.X, e.Y) Then
             isMouseDown = True
             UpdateTrackPosition(e.X)
         End If
@@ -181,7 +182,7 @@ Public Class selmelorPlayer
 
                     Dim pathParts As String() = mp3Decoder.FileName.Split(IO.Path.DirectorySeparatorChar)
                     Dim trackTitle As String = pathParts(pathParts.Length - 1)
-                    trackTitle = trackTitle.Substring(0, trackTitle.LastIndexOf("."c))
+                    trackTitle = IO.Path.GetFileNameWithoutExtension(trackTitle)
                     g.DrawString(trackTitle, Me.Font, tfrBrush, trackerArea, itmS)
                 End Using
             Else
@@ -201,8 +202,8 @@ Public Class selmelorPlayer
         rect.X += 2
         Using oLinePen As New Pen(Color.FromArgb(200, 68, 143, 168), 1.8)
             ' The waveform needs State 1, the same value the refresh thread waits for, and at
-            ' least one sample advanced since the last tick.
-            If isPlayerEnabled AndAlso mp3Decoder.State = 1 AndAlso displayBufferSize > 0 Then
+            ' least one plotted step (8 samples, chNum below) advanced since the last tick.
+            If isPlayerEnabled AndAlso mp3Decoder.State = 1 AndAlso displayBufferSize >= 8 Then
 
                 rect.Height -= 16
                 rect.Y += 8
@@ -258,12 +259,13 @@ Public Class selmelorPlayer
         displayBufferSize = 4608
         Do
             Thread.Sleep(33)
-            If isPlayerEnabled AndAlso mp3Decoder.State = 1 AndAlso mp3Decoder.NormalizedBuffer IsNot Nothing Then
+            ' Once the parent form closes, the control is not invoked any more.
+            If Not cancelThreads AndAlso isPlayerEnabled AndAlso mp3Decoder.State = 1 AndAlso mp3Decoder.NormalizedBuffer IsNot Nothing Then
                 'update what is shown on display
                 Dim rC As Integer = mp3Decoder.ReadCursor * mp3Decoder.NormalizedBuffer.Length
                 ' With 2 channels an odd index moves up by one to the next frame start, e.g. 1001
-                ' becomes 1002.
-                rC += rC Mod mp3Decoder.Channels
+                ' becomes 1002; the buffer's end wraps to its start.
+                rC = (rC + rC Mod mp3Decoder.Channels) Mod mp3Decoder.NormalizedBuffer.Length
                 Dim dBS As Integer = rC - curOffset
                 ' A negative distance means the cursor wrapped: with length 10000, curOffset 9000
                 ' and rC 500 the advance is 1000 + 500 = 1500.
@@ -282,8 +284,9 @@ Public Class selmelorPlayer
 
     Private Sub UpdateTrackPosition(ByVal x As Integer)
         If isPlayerEnabled Then
-            ' Maps x proportionally: x at half the tracker width seeks to half of FileLength.
-            mp3Decoder.Position = (x / trackerArea.Width) * mp3Decoder.FileLength
+            ' Maps x proportionally from the band's left edge: half the tracker width in seeks to
+            ' half of FileLength.
+            mp3Decoder.Position = ((x - trackerArea.X) / trackerArea.Width) * mp3Decoder.FileLength
         End If
     End Sub
 

@@ -116,9 +116,10 @@ Public Class selmelorRating
     End Sub
 
     Private Function PointToValue(ByVal p As Point) As Integer
-        ' Width 183, 5 stars, x 100 and starsArea.X 0 give 100 / 183 * 5 = 2.73, and CInt rounds
-        ' this to 3.
-        Return CInt(((p.X + starsArea.X) / Me.DisplayRectangle.Width) * mNumStars)
+        ' Each star takes Width \ NumStars pixels from starsArea.X on. Width 89, 5 stars and
+        ' starsArea.X 1 give 17 px a star: x 70 gives (70 - 1) / 17 = 4.06, up to 5 stars. A point
+        ' left of the first star gives 0, and one right of the last gives NumStars.
+        Return Math.Min(CInt(Math.Ceiling((p.X - starsArea.X) / (Me.DisplayRectangle.Width \ mNumStars))), mNumStars)
     End Function
 
     Private Sub selmelorRating_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown

@@ -167,7 +167,9 @@ Public Class selmelorTreeView
         ' 32 per frame.
         For i As Integer = 0 To 4
             bounds.Inflate(CInt(-i / 4), CInt(-i / 4))
-            g.DrawRectangle(New Pen(Color.FromArgb(255 - (i * 32), i * 8, i * 8, i * 8)), bounds)
+            Using p As New Pen(Color.FromArgb(255 - (i * 32), i * 8, i * 8, i * 8))
+                g.DrawRectangle(p, bounds)
+            End Using
         Next
 
         g.Dispose()

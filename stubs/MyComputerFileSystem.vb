@@ -1,5 +1,5 @@
 ' Stand-in for the Visual Basic run-time's My.Computer.FileSystem, with only the members that the
-' program calls through it. Under Mono the run-time's DeleteFile(file, UIOption, RecycleOption)
+' program calls through it. Under Mono the run-time's DeleteFile(file, UIOption, RecycleOption, ...)
 ' throws DirectoryNotFoundException for an existing file, so there a file sent to the recycle bin
 ' goes to the desktop's trash (the freedesktop trash folder under the user's data home) instead.
 ' Elsewhere every call hands on to the run-time's own member.
@@ -20,9 +20,9 @@ Namespace My
             Return FileIO.FileSystem.GetTempFileName()
         End Function
 
-        Public Sub DeleteFile(ByVal file As String, ByVal showUI As FileIO.UIOption, ByVal recycle As FileIO.RecycleOption)
+        Public Sub DeleteFile(ByVal file As String, ByVal showUI As FileIO.UIOption, ByVal recycle As FileIO.RecycleOption, ByVal onUserCancel As FileIO.UICancelOption)
             If Not IsRunningMono() Then
-                FileIO.FileSystem.DeleteFile(file, showUI, recycle)
+                FileIO.FileSystem.DeleteFile(file, showUI, recycle, onUserCancel)
             ElseIf recycle = FileIO.RecycleOption.DeletePermanently Then
                 FileIO.FileSystem.DeleteFile(file)
             Else

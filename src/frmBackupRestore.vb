@@ -30,7 +30,8 @@ Public Class frmBackupRestore
     Private Delegate Sub SafeInvoke()
 
     Private Sub HandleFolderChanged()
-        LoadAvailableBackups()
+        ' An emptied box names no folder, and the list stays as it was.
+        If tbcSrcBackup.TextBox.Text <> "" Then LoadAvailableBackups()
     End Sub
 
     Private Sub LoadAvailableBackups()

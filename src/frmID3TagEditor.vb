@@ -392,8 +392,10 @@ Public Class frmID3TagEditor
             If Not System.IO.File.Exists(fileName) Then Continue For
 
             Dim file As TagLib.File = TagLib.File.Create(fileName)
-            ' A file without an Id3v2 tag gets one.
+            ' A file without an Id3v2 tag gets one; a file that can hold none (M4A, OGG, WMA) is
+            ' left as it is.
             Dim id3v2Tag As Id3v2.Tag = CType(file.GetTag(TagTypes.Id3v2, True), Id3v2.Tag)
+            If id3v2Tag Is Nothing Then Continue For
 
             If chkTitle.Checked Then id3v2Tag.Title = tbcTitle.TextBox.Text
             If chkRelease.Checked Then id3v2Tag.Album = cbcReleases.TextBox.Text

@@ -30,4 +30,46 @@ Public Class BackupRestoreTests
             Assert.True(File.Exists(Path.Combine(root, "data", "Trash", "files", item.Text)))
         End Using
     End Sub
+
+    <Fact>
+    Public Sub AFolderThatIsNotThereListsNoBackupsUntilCreateBackupMakesIt()
+        TestCollection.Create()
+        Using f As New frmBackupRestore
+            f.Show()
+            Pump(2000)
+            Assert.Empty(f.lvBackupFiles.Items)
+            ' Typed one keystroke at a time, the box names no folder or one that is not there.
+            f.tbcSrcBackup.TextBox.Text = ""
+            f.tbcSrcBackup.TextBox.Text = Path.Combine(root, "Sav")
+            Assert.Empty(f.lvBackupFiles.Items)
+            f.xlbBackup.PerformClick()
+            Assert.Single(Directory.GetFiles(Path.Combine(root, "Sav")))
+            Assert.Single(f.lvBackupFiles.Items)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub RestoreMakesTheBackupTheCollectionAndAFailedCopyKeepsIt()
+        Dim fileName As String = TestCollection.Create()
+        collection.DeleteTrack(Track("Gamma"))
+        collection.Save()
+        Using f As New frmBackupRestore, answering As Timer = Answer(DialogResult.Yes)
+            f.Show()
+            Pump(2000)
+            f.lvBackupFiles.Items(0).Selected = True
+            f.btnRestore.PerformClick()
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        Assert.Equal(4, New NMLFile(fileName).Tracks().Count())
+        Assert.Equal(3, New NMLFile(Path.Combine(root, "data", "Trash", "files", "collection.nml")).Tracks().Count())
+
+        Using f As New frmBackupRestore, answering As Timer = Answer(DialogResult.Yes)
+            f.Show()
+            Pump(2000)
+            f.lvBackupFiles.Items(0).Selected = True
+            File.Delete(CType(f.lvBackupFiles.Items(0).Tag, FileInfo).FullName)
+            Assert.ThrowsAny(Of IOException)(Sub() f.btnRestore.PerformClick())
+        End Using
+        Assert.Equal(4, New NMLFile(fileName).Tracks().Count())
+    End Sub
 End Class

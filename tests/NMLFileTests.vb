@@ -20,6 +20,12 @@ Public Class NMLFileTests
     End Sub
 
     <Fact>
+    Public Sub APlaylistEntryLeadsToItsCollectionEntry()
+        TestCollection.Create()
+        Assert.Same(Track("Beta"), collection.PlaylistEntryToCollectionEntry(Playlist("Warmup")...<ENTRY>.First()))
+    End Sub
+
+    <Fact>
     Public Sub ReleaseDateReadsYearMonthDayOrNothingWhenMissing()
         TestCollection.Create()
         Assert.Equal(New Date(2010, 3, 5), NMLFile.TraktorDateToDate(Track("Alpha")))
@@ -71,6 +77,12 @@ Public Class NMLFileTests
         Assert.Equal("5", collection.Collection().<NML>.<COLLECTION>.@ENTRIES)
         Assert.Contains(added, collection.PlaylistTracks(Playlist("Warmup")))
         Assert.Contains(added, collection.PlaylistTracks(Playlist("Peak")))
+
+        ' A file without an Id3v2 tag is read through the tag it has.
+        Dim plain As String = Path.Combine(root, "New", "p.flac")
+        WriteFlac(plain, "Plain")
+        collection.InsertTrack(Playlist("Warmup"), plain)
+        Assert.Equal({"Beta", "Alpha", "Newbie", "Plain"}, From t In collection.PlaylistTracks(Playlist("Warmup")) Select t.@TITLE)
     End Sub
 
     <Fact>
@@ -107,6 +119,11 @@ Public Class NMLFileTests
         Assert.Equal(before, File.ReadAllText(Directory.GetFiles(Path.Combine(root, "Backup")).Single()))
         Assert.Equal(3, New NMLFile(fileName).Tracks().Count())
         Assert.False(collection.IsModified)
+
+        ' A collection made in memory has no file to back up yet, and is written all the same.
+        Dim made As String = Path.Combine(root, "made.nml")
+        Call New NMLFile(made, root).Save(True)
+        Assert.Equal(14, New NMLFile(made).Version)
     End Sub
 
     <Fact>

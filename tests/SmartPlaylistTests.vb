@@ -54,6 +54,23 @@ Public Class SmartPlaylistTests
     End Sub
 
     <Fact>
+    Public Sub CancelAfterARefusedOKLeavesTheEditedSmartPlaylistAsItWas()
+        TestCollection.Create()
+        Dim spl As New SmartPlaylist With {.Name = "House"}
+        spl.Conditions.Add(New SmartPlaylist.Condition("Genre", "Equals", "House"))
+        Using f As New frmCreateSmartPlaylist With {.SmartPlaylist = spl}, answering As Timer = Answer(DialogResult.OK)
+            f.Show()
+            f.tbcName.TextBox.Text = ""
+            f.Condition1.cbcComparer.ListBox.SelectedItem = "Contains"
+            f.btnOK.PerformClick()
+            Assert.Equal(DialogResult.None, f.DialogResult)
+            f.btnCancel.PerformClick()
+        End Using
+        Assert.Equal("House", spl.Name)
+        Assert.Equal({"Genre Equals House"}, From c In spl.Conditions Select String.Join(" ", c.FieldName, c.Comparer, c.Value))
+    End Sub
+
+    <Fact>
     Public Sub TextRulesIgnoreCase()
         TestCollection.Create()
         Assert.Equal({"Alpha"}, Matches(New SmartPlaylist.Condition("Artist", "Begins with", "A")))
@@ -82,6 +99,8 @@ Public Class SmartPlaylistTests
         TestCollection.Create()
         Assert.Equal({"Alpha", "Beta", "Gamma"}, Matches(New SmartPlaylist.Condition("Exists", "Yes", "Yes")))
         Assert.Equal({"Delta"}, Matches(New SmartPlaylist.Condition("Exists", "No", "No")))
+        ' The comparer decides where the value is left empty.
+        Assert.Equal({"Alpha", "Beta", "Gamma"}, Matches(New SmartPlaylist.Condition("Exists", "Yes", "")))
     End Sub
 
     <Fact>
@@ -100,5 +119,7 @@ Public Class SmartPlaylistTests
         Assert.Equal({"Alpha", "Beta"}, Titles(spl.Process(collection)))
         spl.Dirtify()
         Assert.Equal({"Alpha", "Beta", "Gamma"}, Titles(spl.Process(collection)))
+        ' A forced scan of the whole collection lists each match once.
+        Assert.Equal({"Alpha", "Beta", "Gamma"}, Titles(spl.Process(collection, True)))
     End Sub
 End Class

@@ -32,6 +32,48 @@ Public Class TagEditorTests
     End Sub
 
     <Fact>
+    Public Sub ARenameLeavesOtherTracksKeysAndATakenNameChangesNothing()
+        TestCollection.Create()
+        Dim other As String = Key(root) & "/:Old/:a.mp3"
+        Playlist("Peak").<PLAYLIST>(0).Add(<ENTRY><PRIMARYKEY TYPE="TRACK" KEY=<%= other %>/></ENTRY>)
+        Dim alpha As XElement = Track("Alpha")
+        Using f As New frmID3TagEditor, answering As Timer = Answer(DialogResult.OK)
+            f.Entries = New List(Of XElement) From {alpha}
+            f.Show()
+            f.tbcFileName.TextBox.Text = "b"
+            f.btnOK.PerformClick()
+            Assert.Equal(DialogResult.None, f.DialogResult)
+            Assert.Equal("a.mp3", alpha.<LOCATION>.@FILE)
+            Assert.Equal({Key(root) & "/:Music/:House/:b.mp3", Key(root) & "/:Music/:House/:a.mp3"}, From k In Playlist("Warmup")...<PRIMARYKEY> Select k.@KEY)
+
+            f.tbcFileName.TextBox.Text = "a2"
+            f.btnOK.PerformClick()
+            Assert.Equal(DialogResult.OK, f.DialogResult)
+        End Using
+        Assert.Equal(other, Playlist("Peak")...<PRIMARYKEY>.Last().@KEY)
+    End Sub
+
+    <Fact>
+    Public Sub TagsAreReadFromAndWrittenToAFileWithoutAnId3v2Tag()
+        TestCollection.Create()
+        Dim fileName As String = Path.Combine(root, "Music", "House", "a.flac")
+        WriteFlac(fileName, "Plain")
+        Dim alpha As XElement = Track("Alpha")
+        alpha.<LOCATION>.@FILE = "a.flac"
+        Using f As New frmID3TagEditor
+            f.Entries = New List(Of XElement) From {alpha}
+            f.Show()
+            f.btnReadTags.PerformClick()
+            Assert.Equal("Alpha", f.tbcTitle.TextBox.Text)
+            f.tbcTitle.TextBox.Text = "Tagged"
+            f.btnWriteTags.PerformClick()
+        End Using
+        Using tagged As TagLib.File = TagLib.File.Create(fileName)
+            Assert.Equal("Tagged", tagged.GetTag(TagLib.TagTypes.Id3v2).Title)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SeveralTracksShareOnlyTheValuesTheyHaveInCommonAndAreNotRenamed()
         TestCollection.Create()
         Dim tracks As New List(Of XElement) From {Track("Alpha"), Track("Beta")}

@@ -61,6 +61,38 @@ Module TestCollection
     End Sub
 
     ''' <summary>
+    ''' A FLAC file with no sound whose Xiph comment holds the title: a file with no Id3v2 tag.
+    ''' </summary>
+    Sub WriteFlac(ByVal fileName As String, ByVal title As String)
+        Directory.CreateDirectory(Path.GetDirectoryName(fileName))
+        ' STREAMINFO's 44100 Hz, two channels and 16 bits a sample, big-endian.
+        Dim format As ULong = (44100UL << 44) Or (1UL << 41) Or (15UL << 36)
+        Using w As New BinaryWriter(File.Create(fileName))
+            w.Write("fLaC".ToCharArray()) : w.Write(New Byte() {&H80, 0, 0, 34, &H10, 0, &H10, 0, 0, 0, 0, 0, 0, 0})
+            w.Write(BitConverter.GetBytes(format).Reverse().ToArray()) : w.Write(New Byte(15) {})
+        End Using
+        Using f As TagLib.File = TagLib.File.Create(fileName)
+            f.GetTag(TagLib.TagTypes.Xiph, True).Title = title
+            f.Save()
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Answers each modal dialog or message box with result from inside its own loop, until
+    ''' disposed.
+    ''' </summary>
+    Function Answer(ByVal result As DialogResult) As Timer
+        Dim timer As New Timer With {.Interval = 100}
+        AddHandler timer.Tick,
+            Sub()
+                Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(o) o.Modal)
+                If f IsNot Nothing Then f.DialogResult = result
+            End Sub
+        timer.Start()
+        Return timer
+    End Function
+
+    ''' <summary>
     ''' A form's private method or field, for what its handler does with the answer of a file or
     ''' folder dialog that a test cannot give.
     ''' </summary>

@@ -266,8 +266,7 @@ Public Class frmID3TagEditor
 
     Private Function ApplyChanges() As Boolean
         ' A single track is renamed before any field is written, so an invalid name or a failed
-        ' rename leaves the entries as they were.
-        ' The key that the first entry has in playlists.
+        ' rename leaves the entries as they were. This is the key its playlist entries hold.
         Dim oldFileName As String = NMLFile.GetTrackFileName(mEntries(0))
 
         ' Validate FileName

@@ -26,7 +26,7 @@ Partial Class Condition
         Me.btnRemove = New APE4TraktorPro.selmelorDarkButton
         Me.btnAdd = New APE4TraktorPro.selmelorDarkButton
         Me.lvData = New APE4TraktorPro.selmelorListView
-        Me.xfxrRating = New APE4TraktorPro.selmelorRating
+        Me.rtgRating = New APE4TraktorPro.selmelorRating
         Me.tbcValue = New APE4TraktorPro.selmelorTextBoxContainer
         Me.cbcComparer = New APE4TraktorPro.selmelorComboBoxContainer
         Me.cbcField = New APE4TraktorPro.selmelorComboBoxContainer
@@ -92,21 +92,21 @@ Partial Class Condition
         Me.lvData.View = System.Windows.Forms.View.Details
         Me.lvData.Visible = False
         '
-        'xfxrRating
+        'rtgRating
         '
-        Me.xfxrRating.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
-        Me.xfxrRating.ColorOff = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer))
-        Me.xfxrRating.ColorOn = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(176, Byte), Integer), CType(CType(58, Byte), Integer))
-        Me.xfxrRating.ColorOver = System.Drawing.Color.Yellow
-        Me.xfxrRating.ForeColor = System.Drawing.Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer))
-        Me.xfxrRating.Location = New System.Drawing.Point(237, 54)
-        Me.xfxrRating.Margin = New System.Windows.Forms.Padding(0)
-        Me.xfxrRating.Name = "xfxrRating"
-        Me.xfxrRating.NumStars = 5
-        Me.xfxrRating.Size = New System.Drawing.Size(89, 18)
-        Me.xfxrRating.TabIndex = 56
-        Me.xfxrRating.Value = 0
-        Me.xfxrRating.Visible = False
+        Me.rtgRating.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
+        Me.rtgRating.ColorOff = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer))
+        Me.rtgRating.ColorOn = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(176, Byte), Integer), CType(CType(58, Byte), Integer))
+        Me.rtgRating.ColorOver = System.Drawing.Color.Yellow
+        Me.rtgRating.ForeColor = System.Drawing.Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer))
+        Me.rtgRating.Location = New System.Drawing.Point(237, 54)
+        Me.rtgRating.Margin = New System.Windows.Forms.Padding(0)
+        Me.rtgRating.Name = "rtgRating"
+        Me.rtgRating.NumStars = 5
+        Me.rtgRating.Size = New System.Drawing.Size(89, 18)
+        Me.rtgRating.TabIndex = 56
+        Me.rtgRating.Value = 0
+        Me.rtgRating.Visible = False
         '
         'tbcValue
         '
@@ -158,7 +158,7 @@ Partial Class Condition
         Me.Controls.Add(Me.btnRemove)
         Me.Controls.Add(Me.btnAdd)
         Me.Controls.Add(Me.lvData)
-        Me.Controls.Add(Me.xfxrRating)
+        Me.Controls.Add(Me.rtgRating)
         Me.Controls.Add(Me.tbcValue)
         Me.Controls.Add(Me.cbcComparer)
         Me.Controls.Add(Me.cbcField)
@@ -172,7 +172,7 @@ Partial Class Condition
     Friend WithEvents cbcField As APE4TraktorPro.selmelorComboBoxContainer
     Friend WithEvents cbcComparer As APE4TraktorPro.selmelorComboBoxContainer
     Friend WithEvents tbcValue As APE4TraktorPro.selmelorTextBoxContainer
-    Friend WithEvents xfxrRating As APE4TraktorPro.selmelorRating
+    Friend WithEvents rtgRating As APE4TraktorPro.selmelorRating
     Friend WithEvents lvData As APE4TraktorPro.selmelorListView
     Friend WithEvents btnAdd As APE4TraktorPro.selmelorDarkButton
     Friend WithEvents btnRemove As APE4TraktorPro.selmelorDarkButton

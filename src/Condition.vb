@@ -37,7 +37,7 @@ Public Class Condition
 
         ' The rating and playlist list sit exactly where the text box is, so whichever input is
         ' shown fills the same spot.
-        Me.xfxrRating.Location = Me.tbcValue.Location
+        Me.rtgRating.Location = Me.tbcValue.Location
         Me.lvData.Location = Me.tbcValue.Location
 
         With Me.lvData
@@ -66,19 +66,19 @@ Public Class Condition
         Me.mComparerType = (From p In Me.spl.Fields Where p.Key = Me.cbcField.TextBox.Text Select p.Value).Single
 
         If Me.mComparerType Is GetType(DrawStars) Then
-            Me.xfxrRating.Visible = True
+            Me.rtgRating.Visible = True
             Me.tbcValue.Visible = False
             Me.lvData.Visible = False
         ElseIf Me.mComparerType Is GetType(List(Of String)) Then
-            Me.xfxrRating.Visible = False
+            Me.rtgRating.Visible = False
             Me.tbcValue.Visible = False
             Me.lvData.Visible = True
         ElseIf Me.mComparerType Is GetType(Boolean) Then
-            Me.xfxrRating.Visible = False
+            Me.rtgRating.Visible = False
             Me.tbcValue.Visible = False
             Me.lvData.Visible = False
         Else
-            Me.xfxrRating.Visible = False
+            Me.rtgRating.Visible = False
             Me.tbcValue.Visible = True
             Me.lvData.Visible = False
         End If

@@ -29,8 +29,8 @@ Partial Class frmBackupRestore
         Me.btnDelete = New System.Windows.Forms.Button()
         Me.btnRestore = New System.Windows.Forms.Button()
         Me.btnTest = New System.Windows.Forms.Button()
-        Me.xlbClose = New System.Windows.Forms.Button()
-        Me.xlbBackup = New System.Windows.Forms.Button()
+        Me.btnClose = New System.Windows.Forms.Button()
+        Me.btnBackup = New System.Windows.Forms.Button()
         Me.Panel1 = New System.Windows.Forms.Panel()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.Label4 = New System.Windows.Forms.Label()
@@ -109,29 +109,29 @@ Partial Class frmBackupRestore
         Me.btnTest.Text = "Test"
         Me.btnTest.UseVisualStyleBackColor = True
         '
-        'xlbClose
+        'btnClose
         '
-        Me.xlbClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.xlbClose.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
-        Me.xlbClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.xlbClose.Location = New System.Drawing.Point(686, 421)
-        Me.xlbClose.Name = "xlbClose"
-        Me.xlbClose.Size = New System.Drawing.Size(79, 27)
-        Me.xlbClose.TabIndex = 82
-        Me.xlbClose.Text = "Close"
-        Me.xlbClose.UseVisualStyleBackColor = True
+        Me.btnClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.btnClose.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
+        Me.btnClose.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnClose.Location = New System.Drawing.Point(686, 421)
+        Me.btnClose.Name = "btnClose"
+        Me.btnClose.Size = New System.Drawing.Size(79, 27)
+        Me.btnClose.TabIndex = 82
+        Me.btnClose.Text = "Close"
+        Me.btnClose.UseVisualStyleBackColor = True
         '
-        'xlbBackup
+        'btnBackup
         '
-        Me.xlbBackup.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.xlbBackup.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
-        Me.xlbBackup.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.xlbBackup.Location = New System.Drawing.Point(82, 363)
-        Me.xlbBackup.Name = "xlbBackup"
-        Me.xlbBackup.Size = New System.Drawing.Size(123, 27)
-        Me.xlbBackup.TabIndex = 81
-        Me.xlbBackup.Text = "Create Backup"
-        Me.xlbBackup.UseVisualStyleBackColor = True
+        Me.btnBackup.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btnBackup.FlatAppearance.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
+        Me.btnBackup.FlatStyle = System.Windows.Forms.FlatStyle.Flat
+        Me.btnBackup.Location = New System.Drawing.Point(82, 363)
+        Me.btnBackup.Name = "btnBackup"
+        Me.btnBackup.Size = New System.Drawing.Size(123, 27)
+        Me.btnBackup.TabIndex = 81
+        Me.btnBackup.Text = "Create Backup"
+        Me.btnBackup.UseVisualStyleBackColor = True
         '
         'Panel1
         '
@@ -233,8 +233,8 @@ Partial Class frmBackupRestore
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.Label3)
         Me.Controls.Add(Me.Panel1)
-        Me.Controls.Add(Me.xlbClose)
-        Me.Controls.Add(Me.xlbBackup)
+        Me.Controls.Add(Me.btnClose)
+        Me.Controls.Add(Me.btnBackup)
         Me.Controls.Add(Me.btnTest)
         Me.Controls.Add(Me.btnDelete)
         Me.Controls.Add(Me.btnRestore)
@@ -260,8 +260,8 @@ Partial Class frmBackupRestore
     Friend WithEvents btnDelete As System.Windows.Forms.Button
     Friend WithEvents btnRestore As System.Windows.Forms.Button
     Friend WithEvents btnTest As System.Windows.Forms.Button
-    Friend WithEvents xlbClose As System.Windows.Forms.Button
-    Friend WithEvents xlbBackup As System.Windows.Forms.Button
+    Friend WithEvents btnClose As System.Windows.Forms.Button
+    Friend WithEvents btnBackup As System.Windows.Forms.Button
     Friend WithEvents Panel1 As System.Windows.Forms.Panel
     Friend WithEvents Label3 As System.Windows.Forms.Label
     Friend WithEvents Label4 As System.Windows.Forms.Label

@@ -78,7 +78,7 @@ Public Class frmBackupRestore
         btnTest.Enabled = theOneItemSelected
     End Sub
 
-    Private Sub xlbBackup_Click(sender As System.Object, e As System.EventArgs) Handles xlbBackup.Click
+    Private Sub btnBackup_Click(sender As System.Object, e As System.EventArgs) Handles btnBackup.Click
         Dim newFileName As String = collection.GetBackupFileName()
         Directory.CreateDirectory(backupFolder)
         collection.ForceSaveAs(Path.Combine(backupFolder, newFileName))
@@ -97,7 +97,7 @@ Public Class frmBackupRestore
         LoadAvailableBackups()
     End Sub
 
-    Private Sub xlbClose_Click(sender As System.Object, e As System.EventArgs) Handles xlbClose.Click
+    Private Sub btnClose_Click(sender As System.Object, e As System.EventArgs) Handles btnClose.Click
         Me.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Close()
     End Sub

@@ -43,8 +43,8 @@ Public Class frmCreateSmartPlaylist
             ' A rule with no Values holds a single Value. For a rating field, CInt needs that
             ' value to be numeric.
             If Me.mSmartPlaylist.Conditions(i).Values Is Nothing OrElse Me.mSmartPlaylist.Conditions(i).Values.Count = 0 Then
-                If current.xfxrRating.Visible Then
-                    current.xfxrRating.Value = CInt(Me.mSmartPlaylist.Conditions(i).Value)
+                If current.rtgRating.Visible Then
+                    current.rtgRating.Value = CInt(Me.mSmartPlaylist.Conditions(i).Value)
                 Else
                     current.tbcValue.TextBox.Text = Me.mSmartPlaylist.Conditions(i).Value
                 End If
@@ -116,8 +116,8 @@ Public Class frmCreateSmartPlaylist
             If cond.cbcField.TextBox.Text = "" OrElse cond.cbcComparer.TextBox.Text = "" Then Continue For
             If cond.tbcValue.Visible Then
                 conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, cond.tbcValue.TextBox.Text))
-            ElseIf cond.xfxrRating.Visible Then
-                conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, CStr(cond.xfxrRating.Value)))
+            ElseIf cond.rtgRating.Visible Then
+                conditions.Add(New SmartPlaylist.Condition(cond.cbcField.TextBox.Text, cond.cbcComparer.TextBox.Text, CStr(cond.rtgRating.Value)))
             ElseIf cond.lvData.Visible Then
                 Dim values As New List(Of String)
                 For Each lvi As ListViewItem In cond.lvData.CheckedItems

@@ -71,7 +71,7 @@ Partial Class frmID3TagEditor
         Me.tbcLastPlayedYear = New APE4TraktorPro.selmelorTextBoxContainer()
         Me.tbcPlaycount = New APE4TraktorPro.selmelorTextBoxContainer()
         Me.tbcReleased = New APE4TraktorPro.selmelorTextBoxContainer()
-        Me.xfxrRating = New APE4TraktorPro.selmelorRating()
+        Me.rtgRating = New APE4TraktorPro.selmelorRating()
         Me.cbcArtists = New APE4TraktorPro.selmelorComboBoxContainer()
         Me.cbcGenres = New APE4TraktorPro.selmelorComboBoxContainer()
         Me.tbcReleasedDay = New APE4TraktorPro.selmelorTextBoxContainer()
@@ -605,20 +605,20 @@ Partial Class frmID3TagEditor
         Me.tbcReleased.TabIndex = 62
         Me.tbcReleased.Visible = False
         '
-        'xfxrRating
+        'rtgRating
         '
-        Me.xfxrRating.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
-        Me.xfxrRating.ColorOff = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer))
-        Me.xfxrRating.ColorOn = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(176, Byte), Integer), CType(CType(58, Byte), Integer))
-        Me.xfxrRating.ColorOver = System.Drawing.Color.Yellow
-        Me.xfxrRating.ForeColor = System.Drawing.Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer))
-        Me.xfxrRating.Location = New System.Drawing.Point(103, 162)
-        Me.xfxrRating.Margin = New System.Windows.Forms.Padding(0)
-        Me.xfxrRating.Name = "xfxrRating"
-        Me.xfxrRating.NumStars = 5
-        Me.xfxrRating.Size = New System.Drawing.Size(79, 18)
-        Me.xfxrRating.TabIndex = 55
-        Me.xfxrRating.Value = 0
+        Me.rtgRating.BorderColor = System.Drawing.Color.FromArgb(CType(CType(117, Byte), Integer), CType(CType(121, Byte), Integer), CType(CType(122, Byte), Integer))
+        Me.rtgRating.ColorOff = System.Drawing.Color.FromArgb(CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer), CType(CType(72, Byte), Integer))
+        Me.rtgRating.ColorOn = System.Drawing.Color.FromArgb(CType(CType(214, Byte), Integer), CType(CType(176, Byte), Integer), CType(CType(58, Byte), Integer))
+        Me.rtgRating.ColorOver = System.Drawing.Color.Yellow
+        Me.rtgRating.ForeColor = System.Drawing.Color.FromArgb(CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer), CType(CType(216, Byte), Integer))
+        Me.rtgRating.Location = New System.Drawing.Point(103, 162)
+        Me.rtgRating.Margin = New System.Windows.Forms.Padding(0)
+        Me.rtgRating.Name = "rtgRating"
+        Me.rtgRating.NumStars = 5
+        Me.rtgRating.Size = New System.Drawing.Size(79, 18)
+        Me.rtgRating.TabIndex = 55
+        Me.rtgRating.Value = 0
         '
         'cbcArtists
         '
@@ -839,7 +839,7 @@ Partial Class frmID3TagEditor
         Me.Controls.Add(Me.btnWriteTags)
         Me.Controls.Add(Me.btnCancel)
         Me.Controls.Add(Me.btnOK)
-        Me.Controls.Add(Me.xfxrRating)
+        Me.Controls.Add(Me.rtgRating)
         Me.Controls.Add(Me.cbcArtists)
         Me.Controls.Add(Me.cbcGenres)
         Me.Controls.Add(Me.chkGenre)
@@ -913,7 +913,7 @@ Partial Class frmID3TagEditor
     Friend WithEvents tbcReleasedDay As APE4TraktorPro.selmelorTextBoxContainer
     Friend WithEvents cbcGenres As APE4TraktorPro.selmelorComboBoxContainer
     Friend WithEvents chkGenre As System.Windows.Forms.CheckBox
-    Friend WithEvents xfxrRating As APE4TraktorPro.selmelorRating
+    Friend WithEvents rtgRating As APE4TraktorPro.selmelorRating
     Friend WithEvents btnOK As System.Windows.Forms.Button
     Friend WithEvents btnCancel As System.Windows.Forms.Button
     Friend WithEvents btnReadTags As System.Windows.Forms.Button

@@ -148,7 +148,7 @@ Public Class frmID3TagEditor
         ' RANKING is stored on a 0–255 scale and shown as 0–5 stars. For example, 153 / 51 = 3. A
         ' value that isn't a multiple of 51 passes through as a fraction, and SetData rounds it
         ' with CInt, so 100 becomes 1.96, which becomes 2.
-        SetData(xfxrRating, CInt(entry.<INFO>.@RANKING) / 51)
+        SetData(rtgRating, CInt(entry.<INFO>.@RANKING) / 51)
         SetData(tbcPlaycount, entry.<INFO>.@PLAYCOUNT)
         SetData(tbcBPM, entry.<TEMPO>.@BPM)
         SetData(tbcLastPlayed, entry.<INFO>.@LAST_PLAYED)
@@ -320,7 +320,7 @@ Public Class frmID3TagEditor
             If chkReleased.Checked Then entry.<INFO>.@RELEASE_DATE = String.Format("{0}/{1}/{2}", tbcReleasedYear.TextBox.Text, tbcReleasedMonth.TextBox.Text, tbcReleasedDay.TextBox.Text)
             If chkGenre.Checked Then entry.<INFO>.@GENRE = cbcGenres.TextBox.Text
             ' Converts stars back to the stored scale, so 3 stars becomes 153.
-            If chkRating.Checked Then entry.<INFO>.@RANKING = (xfxrRating.Value * 51).ToString()
+            If chkRating.Checked Then entry.<INFO>.@RANKING = (rtgRating.Value * 51).ToString()
             If chkPlaycount.Checked Then entry.<INFO>.@PLAYCOUNT = tbcPlaycount.TextBox.Text
             If chkBPM.Checked Then entry.<TEMPO>.@BPM = tbcBPM.TextBox.Text
             If chkLastPlayed.Checked Then entry.<INFO>.@LAST_PLAYED = String.Format("{0}/{1}/{2}", tbcLastPlayedYear.TextBox.Text, tbcLastPlayedMonth.TextBox.Text, tbcLastPlayedDay.TextBox.Text)
@@ -380,7 +380,7 @@ Public Class frmID3TagEditor
             If popularimeterFrames.Count > 0 Then
                 Dim frame As Id3v2.PopularimeterFrame = CType(popularimeterFrames(0), Id3v2.PopularimeterFrame)
                 ' POPM ratings use the same 0–255 scale as RANKING.
-                SetData(xfxrRating, frame.Rating / 51, True)
+                SetData(rtgRating, frame.Rating / 51, True)
             End If
         Next
     End Sub

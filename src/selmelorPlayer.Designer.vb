@@ -22,25 +22,25 @@ Partial Class selmelorPlayer
     ' Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.xlbPlayPause = New APE4TraktorPro.selmelorLightButton()
+        Me.btnPlayPause = New APE4TraktorPro.selmelorLightButton()
         Me.SuspendLayout()
         '
-        'xlbPlayPause
+        'btnPlayPause
         '
-        Me.xlbPlayPause.ForeColor = System.Drawing.Color.Black
-        Me.xlbPlayPause.Image = My.Resources.Resources.play_pause
-        Me.xlbPlayPause.Location = New System.Drawing.Point(37, 34)
-        Me.xlbPlayPause.Name = "xlbPlayPause"
-        Me.xlbPlayPause.Size = New System.Drawing.Size(41, 22)
-        Me.xlbPlayPause.TabIndex = 2
-        Me.xlbPlayPause.UseVisualStyleBackColor = True
+        Me.btnPlayPause.ForeColor = System.Drawing.Color.Black
+        Me.btnPlayPause.Image = My.Resources.Resources.play_pause
+        Me.btnPlayPause.Location = New System.Drawing.Point(37, 34)
+        Me.btnPlayPause.Name = "btnPlayPause"
+        Me.btnPlayPause.Size = New System.Drawing.Size(41, 22)
+        Me.btnPlayPause.TabIndex = 2
+        Me.btnPlayPause.UseVisualStyleBackColor = True
         '
         'selmelorPlayer
         '
         Me.AllowDrop = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.Controls.Add(Me.xlbPlayPause)
+        Me.Controls.Add(Me.btnPlayPause)
         Me.DoubleBuffered = True
         Me.Name = "selmelorPlayer"
         Me.Size = New System.Drawing.Size(256, 150)
@@ -48,6 +48,6 @@ Partial Class selmelorPlayer
 
     End Sub
 
-    Friend WithEvents xlbPlayPause As APE4TraktorPro.selmelorLightButton
+    Friend WithEvents btnPlayPause As APE4TraktorPro.selmelorLightButton
 
 End Class

@@ -159,7 +159,7 @@ Public Class selmelorPlayer
 
             ' With a 256 px control, rect.Width is 252 and tempW is 84 - 50 = 34; with the 41 px
             ' button this gives 252 - 34 - 41 - 7 = 170.
-            Dim tempWDiff As Integer = rect.Width - tempW - xlbPlayPause.Width - 7
+            Dim tempWDiff As Integer = rect.Width - tempW - btnPlayPause.Width - 7
 
             ' The FileLength > 0 test keeps the progress ratio from dividing by zero.
             If isPlayerEnabled AndAlso mp3Decoder.FileLength > 0 Then
@@ -239,8 +239,8 @@ Public Class selmelorPlayer
         End Using
 
         ' The button is placed again on every paint, so it follows resizes.
-        xlbPlayPause.Left = rect.Left - xlbPlayPause.Width - 2
-        xlbPlayPause.Top = (Me.Height - xlbPlayPause.Height) \ 2
+        btnPlayPause.Left = rect.Left - btnPlayPause.Width - 2
+        btnPlayPause.Top = (Me.Height - btnPlayPause.Height) \ 2
     End Sub
 
     Private Sub UpdateDisplay()
@@ -290,7 +290,7 @@ Public Class selmelorPlayer
         End If
     End Sub
 
-    Private Sub xlbPlayPause_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles xlbPlayPause.Click
+    Private Sub btnPlayPause_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPlayPause.Click
         If isPlayerEnabled Then
             If mp3Decoder.FileLength > 0 Then
                 ' State 0 starts playback; any other state pauses.
@@ -309,7 +309,7 @@ Public Class selmelorPlayer
     ''' Clears the I-beam the parent's MouseMove may have left while the pointer was over the
     ''' tracker band.
     ''' </summary>
-    Private Sub xlbPlayPause_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles xlbPlayPause.MouseEnter
+    Private Sub btnPlayPause_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnPlayPause.MouseEnter
         Cursor = Cursors.Default
     End Sub
 End Class

@@ -16,7 +16,7 @@ Public Class BackupRestoreTests
             Assert.Empty(f.lvBackupFiles.Items)
 
             collection.DeleteTrack(Track("Gamma"))
-            f.xlbBackup.PerformClick()
+            f.btnBackup.PerformClick()
             Assert.True(collection.IsModified)
             Dim item As ListViewItem = f.lvBackupFiles.Items.Cast(Of ListViewItem)().Single()
             Assert.Matches("^collection_\d{4}y\d\dm\d\dd_\d\dh\d\dm\d\ds\.nml$", item.Text)
@@ -42,7 +42,7 @@ Public Class BackupRestoreTests
             f.tbcSrcBackup.TextBox.Text = ""
             f.tbcSrcBackup.TextBox.Text = Path.Combine(root, "Sav")
             Assert.Empty(f.lvBackupFiles.Items)
-            f.xlbBackup.PerformClick()
+            f.btnBackup.PerformClick()
             Assert.Single(Directory.GetFiles(Path.Combine(root, "Sav")))
             Assert.Single(f.lvBackupFiles.Items)
         End Using

@@ -28,7 +28,7 @@ Public Class SmartPlaylistTests
             Dim rating As Condition = f.pnlConditions.Controls.OfType(Of Condition)().Last()
             rating.cbcField.ListBox.SelectedItem = "Rating"
             rating.cbcComparer.ListBox.SelectedItem = "Equals or is above"
-            rating.xfxrRating.Value = 4
+            rating.rtgRating.Value = 4
             f.btnOK.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)
         End Using

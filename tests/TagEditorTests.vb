@@ -12,7 +12,7 @@ Public Class TagEditorTests
             f.Show()
             f.tbcTitle.TextBox.Text = "Alpha Two"
             f.cbcGenres.TextBox.Text = "Deep House"
-            f.xfxrRating.Value = 3
+            f.rtgRating.Value = 3
             f.tbcFileName.TextBox.Text = "a2"
             f.btnOK.PerformClick()
             Assert.Equal(DialogResult.OK, f.DialogResult)

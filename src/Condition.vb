@@ -24,10 +24,10 @@ Public Class Condition
         ' Static in an instance method is kept per control, so Initialize runs once per row even
         ' though Load and outside callers may both call it. Without this, the list items and the
         ' SelectedIndexChanged handler would be added twice.
-        Static bt As Boolean
+        Static initialized As Boolean
 
-        If bt Then Return
-        bt = True
+        If initialized Then Return
+        initialized = True
 
         Me.cbcField.SetItems((From p As KeyValuePair(Of String, Type) In Me.spl.Fields Select p.Key).ToList)
         Me.cbcField.TextBox.ReadOnly = True

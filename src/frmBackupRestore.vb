@@ -35,15 +35,15 @@ Public Class frmBackupRestore
     End Sub
 
     Private Sub LoadAvailableBackups()
-        Dim thatDir As DirectoryInfo = New DirectoryInfo(tbcSrcBackup.TextBox.Text)
+        Dim folder As DirectoryInfo = New DirectoryInfo(tbcSrcBackup.TextBox.Text)
         ' Kept so Create Backup writes into the folder that is listed.
-        backupFolder = thatDir.FullName
+        backupFolder = folder.FullName
 
         lvBackupFiles.Items.Clear()
 
         Dim dataWithUnit As DataWithUnit
         ' A folder that does not exist (yet) lists no backups.
-        For Each item In If(thatDir.Exists, thatDir.GetFiles("*.nml"), New FileInfo() {})
+        For Each item In If(folder.Exists, folder.GetFiles("*.nml"), New FileInfo() {})
             With lvBackupFiles.Items.Add(item.Name)
                 .SubItems.Add(String.Format("{0:MMM d, yy h:mm:ss tt}", item.CreationTime))
                 dataWithUnit = ToBytesWithUnits(item.Length)
@@ -71,11 +71,11 @@ Public Class frmBackupRestore
     Private Sub SetButtonsState()
         ' Delete works on any number of rows. Restore and Test read only SelectedItems(0), so they
         ' need exactly one.
-        Dim oneItemSelected As Boolean = (Not lvBackupFiles.SelectedItems Is Nothing AndAlso lvBackupFiles.SelectedItems.Count >= 1)
-        Dim theOneItemSelected As Boolean = (Not lvBackupFiles.SelectedItems Is Nothing AndAlso lvBackupFiles.SelectedItems.Count = 1)
-        btnRestore.Enabled = theOneItemSelected
-        btnDelete.Enabled = oneItemSelected
-        btnTest.Enabled = theOneItemSelected
+        Dim anyItemSelected As Boolean = (Not lvBackupFiles.SelectedItems Is Nothing AndAlso lvBackupFiles.SelectedItems.Count >= 1)
+        Dim oneItemSelected As Boolean = (Not lvBackupFiles.SelectedItems Is Nothing AndAlso lvBackupFiles.SelectedItems.Count = 1)
+        btnRestore.Enabled = oneItemSelected
+        btnDelete.Enabled = anyItemSelected
+        btnTest.Enabled = oneItemSelected
     End Sub
 
     Private Sub btnBackup_Click(sender As System.Object, e As System.EventArgs) Handles btnBackup.Click

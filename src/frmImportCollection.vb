@@ -56,11 +56,11 @@ Public Class frmImportCollection
 
         For Each track In impCol.Tracks
             Dim srcPath As String = NMLFile.GetTrackFilePath(track, True)
-            For Each key In rootPaths
+            For Each root In rootPaths
                 ' Rows whose local value still equals their source are skipped. The first root
                 ' that prefixes the track path wins, and no other root is tried for that track.
-                If key.Key <> key.Value AndAlso srcPath.StartsWith(key.Key) Then
-                    NMLFile.UpdateTrackPath(track, srcPath.Replace(key.Key, key.Value), impCol)
+                If root.Key <> root.Value AndAlso srcPath.StartsWith(root.Key) Then
+                    NMLFile.UpdateTrackPath(track, srcPath.Replace(root.Key, root.Value), impCol)
                     Exit For
                 End If
             Next
@@ -85,11 +85,11 @@ Public Class frmImportCollection
             'Check to see if the path has already been added to the listview, or if it is a 
             'sub folder of an already added path.
             Dim found As Boolean = False
-            For Each key In rootPaths
+            For Each root In rootPaths
                 ' Paths arrive shortest first, so every stored key is no longer than path and
                 ' Substring cannot run past its end. A path that starts with a stored root is
                 ' treated as a subfolder and skipped.
-                If key.Key = path.Substring(0, key.Key.Length) Then
+                If root.Key = path.Substring(0, root.Key.Length) Then
                     found = True
                     Exit For
                 End If

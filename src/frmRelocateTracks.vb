@@ -7,7 +7,7 @@ Imports System.Collections.Generic
 ''' deletes the clone's file, so the live collection only changes on OK.
 ''' </summary>
 Public Class frmRelocateTracks
-    Private f As frmMain
+    Private mainForm As frmMain
     Private col As NMLFile
     Private isRechecking As Boolean
     Private totalItems As Integer
@@ -19,7 +19,7 @@ Public Class frmRelocateTracks
         settings.rmtWindowLocation = Me.Location
         settings.rmtWindowSize = Me.Size
         settings.rmtSplit = scPanel.SplitterDistance
-        RemoveHandler f.DoneAddingItems, AddressOf DoneAddingItems
+        RemoveHandler mainForm.DoneAddingItems, AddressOf DoneAddingItems
     End Sub
 
     Private Sub frmRelocateTracks_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
@@ -33,12 +33,12 @@ Public Class frmRelocateTracks
                                                          Where Not File.Exists _
                                                               (NMLFile.GetTrackFileName(entry, True)) _
                                                          Select entry)
-        f = Me.Owner
-        f.AddColumns(lvTracks)
-        f.AddItems(lvTracks, missingTracks, True)
+        mainForm = Me.Owner
+        mainForm.AddColumns(lvTracks)
+        mainForm.AddItems(lvTracks, missingTracks, True)
         ' The count label waits for the owner to finish filling lvTracks, because totalItems is
         ' only set then.
-        AddHandler f.DoneAddingItems, AddressOf DoneAddingItems
+        AddHandler mainForm.DoneAddingItems, AddressOf DoneAddingItems
 
         lvFolders.Columns.Add("Name")
         lvFolders.AutoResizeColumns(ColumnHeaderAutoResizeStyle.ColumnContent)
@@ -203,13 +203,13 @@ Public Class frmRelocateTracks
             Where i.Text = folder
             Select i).Count > 0 Then Return
 
-        Dim lt As New DirectoryInfo(folder)
+        Dim folderInfo As New DirectoryInfo(folder)
 
         Dim hasFiles As Boolean = False
         ' A folder is listed only if it directly holds a supported file, but its subfolders are
         ' searched either way.
         For Each sft As String In supportedFileTypes
-            If lt.GetFiles("*." & sft).Count > 0 Then
+            If folderInfo.GetFiles("*." & sft).Count > 0 Then
                 hasFiles = True
                 Exit For
             End If
@@ -218,7 +218,7 @@ Public Class frmRelocateTracks
             lvFolders.Items.Add(folder)
         End If
 
-        For Each f As DirectoryInfo In lt.GetDirectories
+        For Each f As DirectoryInfo In folderInfo.GetDirectories
             ' A subfolder that may not be read is passed over with its own subfolders.
             Try
                 AddRecursiveFolders(f.FullName)

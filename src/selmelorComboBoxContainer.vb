@@ -65,7 +65,7 @@ Public Class selmelorComboBoxContainer
     ''' nothing while frm is Nothing. Exceptions are swallowed, e.g. when there is no parent form
     ''' yet.
     ''' </summary>
-    Private Sub NowPlaying_HandleCreated() Handles Me.HandleCreated
+    Private Sub selmelorComboBoxContainer_HandleCreated() Handles Me.HandleCreated
         ' A recreated handle keeps the popup that the first one made, and its Closing hook.
         If frm IsNot Nothing Then Return
         Try

@@ -38,7 +38,7 @@ Public Class selmelorDarkButton
     ''' Left empty so the base background is never drawn under the custom paint.
     ''' </summary>
     Protected Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
-        ' remove default paint, leacge empty
+        ' remove default paint, leave empty
 
     End Sub
 

@@ -41,7 +41,7 @@ Public Class selmelorLightButton
     ''' Left empty so the base background never shows through the custom paint.
     ''' </summary>
     Protected Overrides Sub OnPaintBackground(ByVal pevent As System.Windows.Forms.PaintEventArgs)
-        ' remove default paint, leacge empty
+        ' remove default paint, leave empty
 
     End Sub
 

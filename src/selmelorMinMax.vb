@@ -23,7 +23,7 @@ Public Class selmelorMinMax
 
     End Sub
 
-    Private isMouseIsOver As Boolean
+    Private isMouseOver As Boolean
 
     Protected Overrides Sub OnPaint(ByVal pevent As System.Windows.Forms.PaintEventArgs)
         Dim g As Graphics = pevent.Graphics
@@ -38,7 +38,7 @@ Public Class selmelorMinMax
         Dim bBrush As SolidBrush
         Dim pBrush As New SolidBrush(bPen.Color)
 
-        If isMouseIsOver Then
+        If isMouseOver Then
             bBrush = New SolidBrush(Color.FromArgb(71, 76, 77))
         Else
             bBrush = New SolidBrush(Color.FromArgb(56, 58, 58))
@@ -61,12 +61,12 @@ Public Class selmelorMinMax
     ''' The flag only picks the fill colour; Invalidate makes the change visible at once.
     ''' </summary>
     Private Sub selmelorMinMax_MouseEnter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseEnter
-        isMouseIsOver = True
+        isMouseOver = True
         Invalidate()
     End Sub
 
     Private Sub selmelorMinMax_MouseLeave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.MouseLeave
-        isMouseIsOver = False
+        isMouseOver = False
         Invalidate()
     End Sub
 End Class

@@ -36,11 +36,11 @@ Public Class selmelorTextBoxContainer
         End Set
     End Property
 
-    Private Sub selmelorTextBox_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub selmelorTextBoxContainer_Load(sender As Object, e As EventArgs) Handles Me.Load
         ResetSize()
     End Sub
 
-    Private Sub selmelorTextBox_Paint(sender As Object, e As Windows.Forms.PaintEventArgs) Handles Me.Paint
+    Private Sub selmelorTextBoxContainer_Paint(sender As Object, e As Windows.Forms.PaintEventArgs) Handles Me.Paint
         Dim g As Graphics = e.Graphics
         Dim bounds As Rectangle = Me.DisplayRectangle
         g.SmoothingMode = SmoothingMode.AntiAlias

@@ -66,17 +66,11 @@ Public Class frmRelocateTracks
              Select i).ToList
     End Function
     Private Sub ReCheckItems()
-        Dim ns As XNamespace = XNamespace.Get("")
-        Dim locEL, fileEL As XName
-        locEL = ns.GetName("LOCATION")
-        fileEL = ns.GetName("FILE")
-
         ' This query runs again for each track. Folders are tried in list order and the first
         ' match wins.
         Dim newLocations As IEnumerable(Of String) = (From f As ListViewItem In lvFolders.Items Select f.Text)
         Dim missingItems As List(Of ListViewItem) = GetMissingItems()
-        Dim totalRows As Integer = missingItems.Count
-        Dim itemsLeft As Integer = totalRows
+        Dim itemsLeft As Integer = missingItems.Count
         ' This flag disables every button while DoEvents runs below, so a second scan or closing
         ' the dialog cannot start mid-loop.
         isRechecking = True
@@ -88,7 +82,7 @@ Public Class frmRelocateTracks
                 Dim e As XElement = mItem.Tag
                 ' The FILE attribute of the track's LOCATION element is joined to the candidate
                 ' folder.
-                If File.Exists(Path.Combine(newLocation, My.InternalXmlHelper.AttributeValue(e.Elements(locEL), fileEL))) Then
+                If File.Exists(Path.Combine(newLocation, e.<LOCATION>.@FILE)) Then
                     NMLFile.UpdateTrackPath(e, newLocation, col)
                     itemsLeft -= 1
                     Exit For

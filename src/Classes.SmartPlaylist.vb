@@ -242,8 +242,7 @@ Public Class SmartPlaylist
             Case "Duration"
                 subject = track.<INFO>.@PLAYTIME
             Case "Year"
-                Dim y = NMLFile.TraktorDateToDate(track)
-                subject = y.Year
+                subject = NMLFile.TraktorDateToDate(track).Year
             Case "Rating"
                 ' Converts the stored ranking to stars by dividing by 51, so 255 gives 5 and 153
                 ' gives 3. The comparison value should therefore be a star count.

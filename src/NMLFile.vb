@@ -232,7 +232,7 @@ Public Class NMLFile
     ''' <param name="fileName"></param>
     Friend Sub ForceSaveAs(fileName As String)
         ' The flag is kept so the forced write does not clear this instance's modified state.
-        Dim state = CType(mIsModified, Boolean)
+        Dim state As Boolean = mIsModified
         mIsModified = True
         SaveAs(fileName)
         mIsModified = state
@@ -250,8 +250,7 @@ Public Class NMLFile
             ' ENTRIES on COLLECTION has to follow the number of tracks, so it is raised with
             ' each insert.
             Me.mCollection...<COLLECTION>(0).Add(colTrack)
-            Dim collectionNodes = mCollection...<COLLECTION>
-            collectionNodes.@ENTRIES += 1
+            mCollection...<COLLECTION>.@ENTRIES += 1
         Else
             ' The key uses the "/:" form that PlaylistTracks and
             ' CollectionEntryToPlaylistEntry compare against.
@@ -265,8 +264,7 @@ Public Class NMLFile
                 ' the lookup returns Nothing and this line throws.
                 CollectionEntryToPlaylistEntry(playlist, after).AddAfterSelf(node)
             End If
-            Dim playlistNodes = playlist...<PLAYLIST>
-            playlistNodes.@ENTRIES += 1
+            playlist...<PLAYLIST>.@ENTRIES += 1
         End If
         mIsModified = True
     End Sub
@@ -299,12 +297,11 @@ Public Class NMLFile
             entry = q(0)
         Else
             ' ARTIST is filled from the album artist of the tag, not from the performers.
-            Dim newTrack As XElement = <ENTRY TITLE=<%= tagData.Title %> ARTIST=<%= tagData.FirstAlbumArtist %>>
-                                               <LOCATION DIR=<%= subdirectory %> FILE=<%= fileName %> VOLUME=<%= volume %>></LOCATION>
-                                               <ALBUM TITLE=<%= tagData.Album %>></ALBUM>
-                                               <INFO GENRE=<%= tagData.FirstGenre %> RANKING="0" IMPORT_DATE=<%= NMLFile.DateToTraktorDate(Now) %>></INFO>
-                                           </ENTRY>
-            entry = newTrack
+            entry = <ENTRY TITLE=<%= tagData.Title %> ARTIST=<%= tagData.FirstAlbumArtist %>>
+                        <LOCATION DIR=<%= subdirectory %> FILE=<%= fileName %> VOLUME=<%= volume %>></LOCATION>
+                        <ALBUM TITLE=<%= tagData.Album %>></ALBUM>
+                        <INFO GENRE=<%= tagData.FirstGenre %> RANKING="0" IMPORT_DATE=<%= NMLFile.DateToTraktorDate(Now) %>></INFO>
+                    </ENTRY>
             ' The track goes into the collection first, because playlist entries only hold a
             ' key that is resolved against collection entries.
             InsertTrack(Nothing, entry)
@@ -427,8 +424,7 @@ Public Class NMLFile
             ' left unchanged.
             Try
                 entry.Remove()
-                Dim listNodes = mCollection...<COLLECTION>
-                listNodes.@ENTRIES -= 1
+                mCollection...<COLLECTION>.@ENTRIES -= 1
             Catch
             End Try
         Else
@@ -436,8 +432,7 @@ Public Class NMLFile
             If node IsNot Nothing Then
                 node.Remove()
             End If
-            Dim listNodes = playlist...<PLAYLIST>
-            listNodes.@ENTRIES -= 1
+            playlist...<PLAYLIST>.@ENTRIES -= 1
         End If
         mIsModified = True
     End Sub
@@ -548,7 +543,6 @@ Public Class NMLFile
         ' that temp path, so its Save and backups go to the temp folder.
         Dim tempFileName As String = My.Computer.FileSystem.GetTempFileName
         ForceSaveAs(tempFileName)
-        Clone = New NMLFile(tempFileName)
-        Return Clone
+        Return New NMLFile(tempFileName)
     End Function
 End Class

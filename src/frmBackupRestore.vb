@@ -145,8 +145,8 @@ Public Class frmBackupRestore
                 ' The backup is copied beside the collection first, so a failed copy leaves the
                 ' collection in place. The copy takes the collection's name once that is gone; a
                 ' cancelled delete keeps the collection and drops the copy.
-                Dim i As FileInfo = CType(lvBackupFiles.SelectedItems.Item(0).Tag, FileInfo)
-                Dim copy As FileInfo = i.CopyTo(collection.FileName & ".restore", True)
+                Dim backup As FileInfo = lvBackupFiles.SelectedItems.Item(0).Tag
+                Dim copy As FileInfo = backup.CopyTo(collection.FileName & ".restore", True)
                 My.Computer.FileSystem.DeleteFile(collection.FileName, FileIO.UIOption.AllDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
                 If File.Exists(collection.FileName) Then
                     copy.Delete()

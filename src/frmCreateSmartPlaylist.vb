@@ -93,7 +93,7 @@ Public Class frmCreateSmartPlaylist
         ' gaps. For example, if Condition1's bottom is 30 and the rows are 30 high, the next rows
         ' get tops of 33, then 66.
         Dim currTop As Integer = Me.Condition1.Bottom + 3
-        For Each condition As Condition In (From ctrl In Me.pnlConditions.Controls.Cast(Of Object) Where TypeOf ctrl Is Condition Select ctrl)
+        For Each condition In Me.pnlConditions.Controls.OfType(Of Condition)()
             If condition.Name = Me.Condition1.Name Then Continue For
             condition.Top = currTop
             currTop = condition.Bottom + 3
@@ -110,7 +110,7 @@ Public Class frmCreateSmartPlaylist
         ' object is changed only once the checks below pass, so Cancel leaves it as it was.
         Dim conditions As New List(Of SmartPlaylist.Condition)
 
-        For Each cond As Condition In (From ctrl In Me.pnlConditions.Controls.Cast(Of Object) Where TypeOf ctrl Is Condition Select ctrl)
+        For Each cond In Me.pnlConditions.Controls.OfType(Of Condition)()
             ' Rows with no field or no comparer are skipped, so an empty row does not count toward
             ' the one-rule minimum.
             If cond.cbcField.TextBox.Text = "" OrElse cond.cbcComparer.TextBox.Text = "" Then Continue For

@@ -92,7 +92,7 @@ Public Class frmExportPlaylistAs
 
             Dim xePlaylist As IEnumerable(Of XElement) = collection.PlaylistTracks(lviPlaylist.Tag)
             Dim iCount As Integer = xePlaylist.Count
-            Dim strContent As String, strPath As String
+            Dim strContent As String
             curPlaylist = lviPlaylist.Text
             strContent = "#EXTM3U" & NewLine & NewLine
 
@@ -154,7 +154,7 @@ Public Class frmExportPlaylistAs
 
             Dim xePlaylist As IEnumerable(Of XElement) = collection.PlaylistTracks(lviPlaylist.Tag)
             Dim iCount As Integer = xePlaylist.Count
-            Dim strContent As String, strPath As String
+            Dim strContent As String
             curPlaylist = lviPlaylist.Text
             strContent = "[playlist]" & NewLine
             ' NumberOfEntries is the count taken before the loop. The File/Length/Title indices

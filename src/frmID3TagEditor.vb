@@ -77,21 +77,17 @@ Public Class frmID3TagEditor
         ignoreControls.Clear()
 
         ' First Deselect all CheckBoxes & Textboxes
-        For Each chk As Object In From c In Me.Controls.Cast(Of Object)() Select c Where (TypeOf c Is CheckBox)
-            Dim chkc As CheckBox = CType(chk, CheckBox)
+        For Each chk In Me.Controls.OfType(Of CheckBox)()
             ' chkUpdateTags keeps its state across reloads and Restore.
-            If Not chkc.Name = chkUpdateTags.Name Then chkc.Checked = False
-            chkc = Nothing
+            If Not chk.Name = chkUpdateTags.Name Then chk.Checked = False
         Next
         ' Boxes must be emptied before FillUI, because SetData treats an empty box as free to take
         ' the first entry's value.
-        For Each chk As Object In From c In Me.Controls.Cast(Of Object)() Select c Where (TypeOf c Is selmelorTextBoxContainer)
-            Dim chkc As selmelorTextBoxContainer = CType(chk, selmelorTextBoxContainer)
-            chkc.TextBox.Text = ""
+        For Each tbc In Me.Controls.OfType(Of selmelorTextBoxContainer)()
+            tbc.TextBox.Text = ""
         Next
-        For Each chk As Object In From c In Me.Controls.Cast(Of Object)() Select c Where (TypeOf c Is selmelorComboBoxContainer)
-            Dim chkc As selmelorComboBoxContainer = CType(chk, selmelorComboBoxContainer)
-            chkc.TextBox.Text = ""
+        For Each cbc In Me.Controls.OfType(Of selmelorComboBoxContainer)()
+            cbc.TextBox.Text = ""
         Next
 
         For Each entry As XElement In mEntries
@@ -211,7 +207,7 @@ Public Class frmID3TagEditor
         Dim chkName As String = String.Concat("chk", ctrlName.Substring(3))
         If chkName.EndsWith("s") Then chkName = chkName.Substring(0, chkName.Length - 1)
 
-        Dim ctrl = From c In Me.Controls().Cast(Of Object)().Select(Function(c1) CType(c1, Control)) Where c.Name = chkName
+        Dim ctrl = From c In Me.Controls.Cast(Of Control)() Where c.Name = chkName
         If ctrl.Count > 0 Then
             Return CType(ctrl.First, CheckBox)
         End If
@@ -252,7 +248,7 @@ Public Class frmID3TagEditor
 
     Private Function GetTextBox(ByVal prefix As String, ByVal suffix As String) As selmelorTextBoxContainer
         Dim ctrlName As String = String.Concat(prefix, suffix)
-        Dim ctrl = From c In Me.Controls().Cast(Of Object)().Select(Function(c1) CType(c1, Control)) Where c.Name = ctrlName
+        Dim ctrl = From c In Me.Controls.Cast(Of Control)() Where c.Name = ctrlName
         If ctrl.Count > 0 Then
             Return CType(ctrl.First, selmelorTextBoxContainer)
         Else

@@ -74,8 +74,7 @@ Public Class selmelorTreeNode
             ' one node in the tree stays highlighted.
             Dim change As Boolean = mIsHighlighted <> value
 
-            For Each node As selmelorTreeNode In TreeView.GetAllNodes() _
-                .Select(Function(n) n).Where(Function(n) n.IsHighlighted AndAlso Not n.Equals(Me))
+            For Each node As selmelorTreeNode In TreeView.GetAllNodes().Where(Function(n) n.IsHighlighted AndAlso Not n.Equals(Me))
                 node.mIsHighlighted = False
                 TreeView.Invalidate(node.Bounds)
             Next

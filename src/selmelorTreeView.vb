@@ -22,8 +22,7 @@ Public Class selmelorTreeView
 
     Public ReadOnly Property HighlightedNode As selmelorTreeNode
         Get
-            Dim res = GetAllNodes() _
-                        .Select(Function(n) n).Where(Function(n) n.IsHighlighted)
+            Dim res = GetAllNodes().Where(Function(n) n.IsHighlighted)
             If res.Count > 0 Then
                 Return res.First()
             Else

@@ -273,12 +273,12 @@ Public Class SmartPlaylist
             c.Value = c.Comparer
         End If
 
-        Dim fileexists = IO.File.Exists(NMLFile.GetTrackFileName(track, True))
+        Dim fileExists = IO.File.Exists(NMLFile.GetTrackFileName(track, True))
         ' The comparer decides: "Yes" requires the file to exist, "No" requires it to be missing.
         Dim value As Boolean = c.Comparer = mComparers(mFields(c.FieldName))(0) '= "Yes"
 
         ' compare subject with value
-        c.Result = fileexists = value
+        c.Result = fileExists = value
     End Sub
 
     <Runtime.Serialization.OnDeserialized()>

@@ -43,11 +43,11 @@ Public Class NMLFile
         mCollection = New XDocument
         ' This document has no COLLECTION or PLAYLISTS element, so Tracks and Playlists return
         ' nothing until they are added.
-        Dim centralObject As XElement = <NML VERSION=<%= NML_SUPPORTED_VERSION %>>
-                                                <HEAD COMPANY="www.native-instruments.com" PROGRAM="Traktor - Native Instruments"/>
-                                                <MUSICFOLDERS></MUSICFOLDERS>
-                                            </NML>
-        mCollection.Add(centralObject)
+        Dim root As XElement = <NML VERSION=<%= NML_SUPPORTED_VERSION %>>
+                                   <HEAD COMPANY="www.native-instruments.com" PROGRAM="Traktor - Native Instruments"/>
+                                   <MUSICFOLDERS></MUSICFOLDERS>
+                               </NML>
+        mCollection.Add(root)
     End Sub
 
     ''' <summary>

@@ -202,7 +202,7 @@ Public Class selmelorPlayer
         rect.X += 2
         Using oLinePen As New Pen(Color.FromArgb(200, 68, 143, 168), 1.8)
             ' The waveform needs State 1, the same value the refresh thread waits for, and at
-            ' least one plotted step (8 samples, chNum below) advanced since the last tick.
+            ' least one plotted step (8 samples, framesPerPoint below) advanced since the last tick.
             If isPlayerEnabled AndAlso mp3Decoder.State = 1 AndAlso displayBufferSize >= 8 Then
 
                 rect.Height -= 16
@@ -219,19 +219,19 @@ Public Class selmelorPlayer
                 Dim p2 As Point = p1
 
                 ' Plots one point every 8 frames; 4608 new samples give 4608 \ 8 = 576 segments.
-                Dim chNum As Integer = 8
+                Dim framesPerPoint As Integer = 8
 
                 Do
                     ci += 1
                     ' The Mod wraps the index because the decoder buffer is read as a ring.
-                    iOffset = (iOffset + mp3Decoder.Channels * chNum) Mod mp3Decoder.NormalizedBuffer.Length
+                    iOffset = (iOffset + mp3Decoder.Channels * framesPerPoint) Mod mp3Decoder.NormalizedBuffer.Length
 
-                    p2.X = rect.X + ci / (displayBufferSize \ chNum) * rect.Width
+                    p2.X = rect.X + ci / (displayBufferSize \ framesPerPoint) * rect.Width
                     p2.Y = rect.Y + rect.Height / 2 - (normBuffer(iOffset) / clVal * rect.Height)
 
                     g.DrawLine(oLinePen, p1, p2)
                     p1 = p2
-                Loop While ci < displayBufferSize \ chNum
+                Loop While ci < displayBufferSize \ framesPerPoint
             Else
                 ' A flat centre line stands in for the waveform when nothing is playing.
                 g.DrawLine(oLinePen, rect.X, rect.Y + rect.Height \ 2, rect.Right, rect.Y + rect.Height \ 2)
